@@ -3,7 +3,7 @@ Imports DbCode
 Imports ReceiptPrinting
 Imports FedExWeb
 Imports ThermalPrinting
-Imports ShipRiteReports
+Imports RaldeViaReports
 Imports CommonMsgBox
 Imports EmailNotification
 Imports System.Drawing.Printing
@@ -63,9 +63,9 @@ Public Class CustomerPickup
 
     Private Function load_Packages_OverDaysOld(ByVal overDaysOld As Integer) As Boolean
         Dim ret As Boolean = False
-        Dim dreader As OleDb.OleDbDataReader = Nothing
+        Dim dreader As Common.DbDataReader = Nothing
 
-        If Shiprite_MailboxPackagesDb.Read_Packages(dreader) Then
+        If RaldeVia_MailboxPackagesDb.Read_Packages(dreader) Then
             While dreader.Read
                 ' The comparison is strict, so a difference of exactly overDaysOld is left out.
                 If overDaysOld < _Date.Diff_Dates(dreader.Item("ReceivedDate"), Date.Today) Then
@@ -78,19 +78,19 @@ Public Class CustomerPickup
 
             chkCheckAll.Checked = False
         End If
-        Shiprite_MailboxPackagesDb.Close_dreader(dreader)
+        RaldeVia_MailboxPackagesDb.Close_dreader(dreader)
 
         count_List()
         Return True
     End Function
     Private Function load_Package(ByVal trackingNo As String) As Boolean
         Dim ret As Boolean = False
-        Dim dreader As OleDb.OleDbDataReader
+        Dim dreader As Common.DbDataReader
 
         CommonShip.BarCode.ShippingCo(trackingNo)
 
         dreader = Nothing
-        If Shiprite_MailboxPackagesDb.Read_Package(trackingNo, dreader) Then
+        If RaldeVia_MailboxPackagesDb.Read_Package(trackingNo, dreader) Then
             ' An empty PickedupDate is the only test for a package still being held. Any stored
             ' date, including one from a return to driver, leads to the already-picked-up message.
             If String.IsNullOrEmpty(Null2DefaultValue(dreader.Item("PickedupDate"), "").ToString) Then
@@ -119,7 +119,7 @@ Public Class CustomerPickup
                     ' is added. The list is not cleared first, so repeated walk-in scans
                     ' accumulate.
                     If 0 <> txtMailboxName.Text.Length Then
-                        If Shiprite_MailboxPackagesDb.Read_Packages(Val(txtMailboxNo.Text), txtMailboxName.Text, dreader) Then
+                        If RaldeVia_MailboxPackagesDb.Read_Packages(Val(txtMailboxNo.Text), txtMailboxName.Text, dreader) Then
                             While dreader.Read
                                 add_ListItem(dreader)
                             End While
@@ -138,8 +138,8 @@ Public Class CustomerPickup
                     If load_Mailbox() Then
                         ' The package reader is closed before the same variable receives the
                         ' mailbox list.
-                        Shiprite_MailboxPackagesDb.Close_dreader(dreader)
-                        If Shiprite_MailboxPackagesDb.Read_Packages(Val(txtMailboxNo.Text), dreader) Then
+                        RaldeVia_MailboxPackagesDb.Close_dreader(dreader)
+                        If RaldeVia_MailboxPackagesDb.Read_Packages(Val(txtMailboxNo.Text), dreader) Then
                             While dreader.Read
                                 add_ListItem(dreader)
                             End While
@@ -157,41 +157,41 @@ Public Class CustomerPickup
         If 0 = Val(txtMailboxNo.Text) Then txtPackageTrackingNo.Text = String.Empty
         count_List()
         chkHoldForPickup_VisibleOnOff()
-        Shiprite_MailboxPackagesDb.Close_dreader(dreader)
+        RaldeVia_MailboxPackagesDb.Close_dreader(dreader)
         Return ret
     End Function
     Private Function load_Packages(ByVal mailbox As String) As Boolean
         Dim ret As Boolean = False
-        Dim dreader As OleDb.OleDbDataReader
+        Dim dreader As Common.DbDataReader
 
         dreader = Nothing
-        If Shiprite_MailboxPackagesDb.Read_Packages(mailbox, dreader) Then
+        If RaldeVia_MailboxPackagesDb.Read_Packages(mailbox, dreader) Then
             While dreader.Read
                 add_ListItem(dreader)
             End While
             chkCheckAll.Checked = True
         End If
-        Shiprite_MailboxPackagesDb.Close_dreader(dreader)
+        RaldeVia_MailboxPackagesDb.Close_dreader(dreader)
         count_List()
         chkHoldForPickup_VisibleOnOff()
         Return True
     End Function
     Private Function load_Packages(ByVal mailbox As String, ByVal mailboxname As String) As Boolean
         Dim ret As Boolean = False
-        Dim dreader As OleDb.OleDbDataReader
+        Dim dreader As Common.DbDataReader
 
         dreader = Nothing
-        If Shiprite_MailboxPackagesDb.Read_Packages(mailbox, mailboxname, dreader) Then
+        If RaldeVia_MailboxPackagesDb.Read_Packages(mailbox, mailboxname, dreader) Then
             While dreader.Read
                 add_ListItem(dreader)
             End While
             chkCheckAll.Checked = True
         End If
-        Shiprite_MailboxPackagesDb.Close_dreader(dreader)
+        RaldeVia_MailboxPackagesDb.Close_dreader(dreader)
         count_List()
         Return True
     End Function
-    Private Function add_ListItem(ByVal dreader As OleDb.OleDbDataReader) As Boolean
+    Private Function add_ListItem(ByVal dreader As Common.DbDataReader) As Boolean
         Dim ret As Boolean = False
         Dim lvItem As New ListViewItem
         ' The column order here must match the designer columns and the readers of SubItems(1) and
@@ -246,7 +246,7 @@ Public Class CustomerPickup
 
         ' A non-numeric mailbox entry leaves the labels and lists unchanged.
         If IsNumeric(txtMailboxNo.Text) Then
-            If ShipRiteDb.Mailbox_GetExpirationDate(Val(txtMailboxNo.Text), expDate, isExp) Then
+            If RaldeViaDb.Mailbox_GetExpirationDate(Val(txtMailboxNo.Text), expDate, isExp) Then
                 ' isExp set means the box is rented. An expired rental still loads its names and
                 ' packages; only the date turns red.
                 If isExp Then
@@ -260,15 +260,15 @@ Public Class CustomerPickup
                     End If
                     txtPickedupBy.Items.Clear()
                     txtPickedupBy.Text = String.Empty
-                    Dim dreader As OleDb.OleDbDataReader = Nothing
-                    If ShipRiteDb.Mailbox_GetNameList(Val(txtMailboxNo.Text), dreader) Then
+                    Dim dreader As Common.DbDataReader = Nothing
+                    If RaldeViaDb.Mailbox_GetNameList(Val(txtMailboxNo.Text), dreader) Then
                         While dreader.Read
                             txtPickedupBy.Items.Add(Null2DefaultValue(dreader.Item(0), ""))
                         End While
                     End If
                     dreader = Nothing
 
-                    txtMailboxName.Text = ShipRiteDb.Mailbox_GetName(Val(txtMailboxNo.Text))
+                    txtMailboxName.Text = RaldeViaDb.Mailbox_GetName(Val(txtMailboxNo.Text))
                     ' The signer defaults to the mailbox name, and the other names on the box are
                     ' offered in the list.
                     txtPickedupBy.Text = txtMailboxName.Text
@@ -592,7 +592,7 @@ Public Class CustomerPickup
         ' that names Mailbox_Packages and the PackageID first. Keep this one, with True as the
         ' fifth argument, last.
         sqlcmd = sqlU.Qry_UPDATE("CheckOutNotes", txtCheckOutNotes.Text, sqlU.TXT_, False, True, "UNITS", "VLUID <> 0", 1)
-        ret = Shiprite_MailboxPackagesDb.Execute(sqlcmd)
+        ret = RaldeVia_MailboxPackagesDb.Execute(sqlcmd)
         sqlU = Nothing
         lvItemWithObject = Nothing
         Return ret
@@ -788,7 +788,7 @@ Public Class CustomerPickup
         ' field must be added before it.
         sqlcmd = sqlU.Qry_UPDATE("PickedupDate", DateTime.Now.ToString, sqlU.TXT_, False, True, "UNITS", "VLUID <> 0", 1)
 
-        ret = Shiprite_MailboxPackagesDb.Execute(sqlcmd)
+        ret = RaldeVia_MailboxPackagesDb.Execute(sqlcmd)
         sqlU = Nothing
         lvItemWithObject = Nothing
         Return ret

@@ -61,7 +61,7 @@ Public Class EmailBoxHolder
 
     Private Sub read_AllMailboNames()
         txtMailboxName.Text = String.Empty
-        Dim odr As OleDbDataReader = Nothing
+        Dim odr As Common.DbDataReader = Nothing
 
         If (RaldeViaDb.Mailbox_GetNameList(odr)) Then
             txtMailboxName.Items.Clear()
@@ -117,7 +117,7 @@ Public Class EmailBoxHolder
 
                     txtMailboxName.Items.Clear()
                     txtMailboxName.Text = String.Empty
-                    Dim odr As OleDbDataReader = Nothing
+                    Dim odr As Common.DbDataReader = Nothing
 
                     If (RaldeViaDb.Mailbox_GetNameList(Val(txtMailboxNo.Text), odr)) Then
 

@@ -83,7 +83,7 @@ Partial Public Class MailboxPackage
             Call read_MySettings()
             ' gDBPath is the folder of the packages database. The zip code database and the
             ' notification templates are looked up there.
-            Me.gDBPath = CommonCode._Files.Get_DirName(DbCode.Shiprite_MailboxPackagesDb.path2db)
+            Me.gDBPath = CommonCode._Files.Get_DirName(DbCode.RaldeVia_MailboxPackagesDb.path2db)
 
             Me.ToolTip1.IsBalloon = True
             ToolTip1.SetToolTip(Me.chkFedEx_HAL, "FedEx Hold at Location")
@@ -164,12 +164,12 @@ Partial Public Class MailboxPackage
     ''' row. The current scan is therefore not added, and the tracking box is cleared for a rescan.
     ''' </summary>
     Private Function isExist_DbItem(ByVal trackingno As String) As Boolean
-        Dim isExist As Boolean = DbCode.Shiprite_MailboxPackagesDb.IsExist_TrackingNo(trackingno)
+        Dim isExist As Boolean = DbCode.RaldeVia_MailboxPackagesDb.IsExist_TrackingNo(trackingno)
         If (isExist AndAlso DialogResult.Yes = Questional("This Tracking# is already in the database! Do you want to Delete it?", "Delete?")) Then
             ' Single quotes in the tracking number are doubled so they cannot end the SQL string
             ' literal.
             Dim sqlText As String = "Delete * From Mailbox_Packages Where [TrackingNo]='" & Strings.Replace(trackingno, "'", "''") & "'"
-            If DbCode.Shiprite_MailboxPackagesDb.Execute(sqlText) Then
+            If DbCode.RaldeVia_MailboxPackagesDb.Execute(sqlText) Then
                 Informational("Successfully!", "Deleted!")
                 Me.txtPackageTrackingNo.Text = String.Empty
             End If
@@ -257,8 +257,8 @@ Partial Public Class MailboxPackage
     Private Sub read_AllMailboNames()
         Me.txtMailboxName.Text = String.Empty
         ' index check
-        Dim reader As OleDb.OleDbDataReader = Nothing
-        If (DbCode.ShipRiteDb.Mailbox_GetNameList(reader)) Then
+        Dim reader As Common.DbDataReader = Nothing
+        If (DbCode.RaldeViaDb.Mailbox_GetNameList(reader)) Then
             Me.txtMailboxName.Items.Clear()
             While (reader.Read)
                 Dim mboxName As New _MboxName
@@ -291,7 +291,7 @@ Partial Public Class MailboxPackage
         End If
         Dim vRentDate As DateTime
         Dim vRentStatus As Boolean
-        If (DbCode.ShipRiteDb.Mailbox_GetExpirationDate(CLng(Val(Me.txtMailboxNo.Text)), vRentDate, vRentStatus)) Then
+        If (DbCode.RaldeViaDb.Mailbox_GetExpirationDate(CLng(Val(Me.txtMailboxNo.Text)), vRentDate, vRentStatus)) Then
             ' Records that this number has been looked up. See the early exit above.
             Me.txtMailboxNo.Tag = Me.txtMailboxNo.Text
             If (vRentStatus) Then
@@ -309,8 +309,8 @@ Partial Public Class MailboxPackage
                 Me.txtMailboxName.Text = String.Empty
 
                 ' index check
-                Dim reader As OleDb.OleDbDataReader = Nothing
-                If (DbCode.ShipRiteDb.Mailbox_GetNameList(CLng(Val(Me.txtMailboxNo.Text)), reader)) Then
+                Dim reader As Common.DbDataReader = Nothing
+                If (DbCode.RaldeViaDb.Mailbox_GetNameList(CLng(Val(Me.txtMailboxNo.Text)), reader)) Then
                     While (reader.Read)
                         Dim mboxName As New _MboxName
                         mboxName.MboxNo = Val(Me.txtMailboxNo.Text)
@@ -321,7 +321,7 @@ Partial Public Class MailboxPackage
                         Me.txtMailboxName.Items.Add(mboxName)
                     End While
 
-                    Dim getMboxName As String = DbCode.ShipRiteDb.Mailbox_GetName(CType(Val(Me.txtMailboxNo.Text), Long))
+                    Dim getMboxName As String = DbCode.RaldeViaDb.Mailbox_GetName(CType(Val(Me.txtMailboxNo.Text), Long))
                     If (0 <> getMboxName.Length) Then
                         ' Selects the name the database reports for this box, if it is one of the
                         ' loaded names.
@@ -451,7 +451,7 @@ Partial Public Class MailboxPackage
                 ' chosen contact, which create_PackageObject_FromScreen prefers over the selected
                 ' list item for CustomerID, Email and SMS.
                 vAddress.CompanyName = Me.txtMailboxName.Text
-                If ShipAddressEntry._AddressEntry.AddressEntry_ShowForm(frmProp, DbCode.ShipRiteDb.path2db, Me.gDBPath + "\zipcodes.mdb", vAddress, True) Then
+                If ShipAddressEntry._AddressEntry.AddressEntry_ShowForm(frmProp, DbCode.RaldeViaDb.path2db, Me.gDBPath + "\zipcodes.mdb", vAddress, True) Then
                     Me.txtMailboxName.Text = vAddress.CompanyName
                     Me.txtMailboxName.Tag = vAddress
                     Me.txtPackageTrackingNo.Select()
@@ -655,7 +655,7 @@ Partial Public Class MailboxPackage
         query.Qry_INSERT("CheckInNotes", package.Notes, query.TXT_, False, False, "SORZHLP", 1)
         query.Qry_INSERT("Location", package.Location, query.TXT_, False, False, "SORZHLP", 1)
         sqlText = query.Qry_INSERT("Clerk", Clerk, query.TXT_, False, True, "SORZHLP", 1)
-        resultok = DbCode.Shiprite_MailboxPackagesDb.Execute(sqlText)
+        resultok = DbCode.RaldeVia_MailboxPackagesDb.Execute(sqlText)
         query = Nothing
 
         package = Nothing

@@ -334,7 +334,7 @@ Public Class PackageInventory
 
         get_PackageClass_byTrackingNo = False
 
-        Dim dreader As OleDb.OleDbDataReader = Nothing
+        Dim dreader As Common.DbDataReader = Nothing
         ' The value is tried first as a stored barcode scan and then as a tracking number.
         If Raldevia_MailboxPackagesDb.Read_Package_ByBarcodeScan(trackingno, dreader) OrElse Raldevia_MailboxPackagesDb.Read_Package(trackingno, dreader) Then
             Dim packClass As String = _Convert.Null2DefaultValue(dreader("PackageClass"), "")
@@ -394,7 +394,7 @@ Public Class PackageInventory
 
         clear_List()
 
-        Dim pack_dreader As OleDb.OleDbDataReader = Nothing
+        Dim pack_dreader As Common.DbDataReader = Nothing
         If Raldevia_MailboxPackagesDb.Read_Packages(mbox, pack_dreader) Then
             While pack_dreader.Read
                 ' add_ListItem always returns True, so this returns True only when at least one
@@ -415,7 +415,7 @@ Public Class PackageInventory
 
         clear_List()
 
-        Dim pack_dreader As OleDb.OleDbDataReader = Nothing
+        Dim pack_dreader As Common.DbDataReader = Nothing
         If Raldevia_MailboxPackagesDb.Read_Packages_ByClass(packclass, pack_dreader) Then
             While pack_dreader.Read
                 load_Packages_byClass = add_ListItem(pack_dreader)
@@ -427,7 +427,7 @@ Public Class PackageInventory
     End Function
 
     Private colPackages As New List(Of ListViewItem)
-    Private Function add_ListItem(dreader As OleDb.OleDbDataReader) As Boolean
+    Private Function add_ListItem(dreader As Common.DbDataReader) As Boolean
 
         add_ListItem = False
         Dim dt As Date

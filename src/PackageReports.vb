@@ -45,9 +45,9 @@ Public Class PackageReports
     ''' read fails, the list is left empty.
     ''' </summary>
     Private Sub load_CustomerNames()
-        Dim objReader As OleDb.OleDbDataReader = Nothing
+        Dim objReader As Common.DbDataReader = Nothing
         cmbCustomerName.Items.Clear()
-        If DbCode.Shiprite_MailboxPackagesDb.Read_MailboxNames_All(objReader) Then
+        If DbCode.RaldeVia_MailboxPackagesDb.Read_MailboxNames_All(objReader) Then
             While objReader.Read
                 cmbCustomerName.Items.Add(CommonCode._Convert.Null2DefaultValue(objReader.Item("MailboxName"), ""))
             End While
@@ -58,9 +58,9 @@ Public Class PackageReports
     ''' Same as load_CustomerNames, but for the pickup-person combo, using the PickedupBy column.
     ''' </summary>
     Private Sub load_PickupNames()
-        Dim objReader As OleDb.OleDbDataReader = Nothing
+        Dim objReader As Common.DbDataReader = Nothing
         cmbPOD_byCustomer.Items.Clear()
-        If DbCode.Shiprite_MailboxPackagesDb.Read_PickupNames_All(objReader) Then
+        If DbCode.RaldeVia_MailboxPackagesDb.Read_PickupNames_All(objReader) Then
             While objReader.Read
                 cmbPOD_byCustomer.Items.Add(CommonCode._Convert.Null2DefaultValue(objReader.Item("PickedupBy"), ""))
             End While
@@ -536,7 +536,7 @@ Public Class PackageReports
     Private Sub lklAllPackagesButSigned_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklAllPackagesButSigned.LinkClicked
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim obj As New ShipRiteReports._ReportObject
+            Dim obj As New RaldeViaReports._ReportObject
             DbCode.ReportsDb.Get_ReportPrinterName("ReportPrinter", obj.PrinterName)
             CommonMsgBox._ReportPreviewDialog.Open_ReportPreviewDialog(obj.PrinterName)
             ' Abort means the dialog was cancelled. Exit Sub inside Try still runs Finally, which
@@ -562,7 +562,7 @@ Public Class PackageReports
                 Else
                     obj.ReportFormula = String.Format("isnull({{Mailbox_Packages.PickedupBy}}) and {0}", obj.ReportFormula)
                 End If
-                ShipRiteReports._LocalReport.Execute_ODBC(obj)
+                RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If
             obj = Nothing
         Catch ex As Exception
@@ -575,7 +575,7 @@ Public Class PackageReports
     Private Sub lklAllPackagesSigned_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklAllPackagesSigned.LinkClicked
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim obj As New ShipRiteReports._ReportObject
+            Dim obj As New RaldeViaReports._ReportObject
             DbCode.ReportsDb.Get_ReportPrinterName("ReportPrinter", obj.PrinterName)
             CommonMsgBox._ReportPreviewDialog.Open_ReportPreviewDialog(obj.PrinterName)
             If CommonMsgBox._ReportPreviewDialog.DialogResult = Windows.Forms.DialogResult.Abort Then Exit Sub
@@ -593,7 +593,7 @@ Public Class PackageReports
                 Else
                     obj.ReportFormula = String.Format("not isnull({{Mailbox_Packages.PickedupBy}}) and {0}", obj.ReportFormula)
                 End If
-                ShipRiteReports._LocalReport.Execute_ODBC(obj)
+                RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If
             obj = Nothing
         Catch ex As Exception
@@ -606,7 +606,7 @@ Public Class PackageReports
     Private Sub lklMailboxPackageHistory_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklMailboxPackageHistory.LinkClicked
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim obj As New ShipRiteReports._ReportObject
+            Dim obj As New RaldeViaReports._ReportObject
             DbCode.ReportsDb.Get_ReportPrinterName("ReportPrinter", obj.PrinterName)
             CommonMsgBox._ReportPreviewDialog.Open_ReportPreviewDialog(obj.PrinterName)
             If CommonMsgBox._ReportPreviewDialog.DialogResult = Windows.Forms.DialogResult.Abort Then Exit Sub
@@ -630,7 +630,7 @@ Public Class PackageReports
                     End If
                 End If
                 obj.ReportParameters.Add(mbox_txt)
-                ShipRiteReports._LocalReport.Execute_ODBC(obj)
+                RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If
             obj = Nothing
         Catch ex As Exception
@@ -643,7 +643,7 @@ Public Class PackageReports
     Private Sub lklMailboxPackageHistoryByCustomer_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklMailboxPackageHistoryByCustomer.LinkClicked
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim obj As New ShipRiteReports._ReportObject
+            Dim obj As New RaldeViaReports._ReportObject
             DbCode.ReportsDb.Get_ReportPrinterName("ReportPrinter", obj.PrinterName)
             CommonMsgBox._ReportPreviewDialog.Open_ReportPreviewDialog(obj.PrinterName)
             If CommonMsgBox._ReportPreviewDialog.DialogResult = Windows.Forms.DialogResult.Abort Then Exit Sub
@@ -670,7 +670,7 @@ Public Class PackageReports
                 ' The caption is always added, even when empty, so the report always gets the same
                 ' number of parameters.
                 obj.ReportParameters.Add(customer_txt)
-                ShipRiteReports._LocalReport.Execute_ODBC(obj)
+                RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If
             obj = Nothing
         Catch ex As Exception
@@ -687,7 +687,7 @@ Public Class PackageReports
     Private Sub lklPOD_byDateRange_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklPOD_byDateRange.LinkClicked
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim obj As New ShipRiteReports._ReportObject
+            Dim obj As New RaldeViaReports._ReportObject
             DbCode.ReportsDb.Get_ReportPrinterName("ReportPrinter", obj.PrinterName)
             CommonMsgBox._ReportPreviewDialog.Open_ReportPreviewDialog(obj.PrinterName)
             If CommonMsgBox._ReportPreviewDialog.DialogResult = Windows.Forms.DialogResult.Abort Then Exit Sub
@@ -702,7 +702,7 @@ Public Class PackageReports
                 Else
                     obj.ReportFormula = String.Format("{{Mailbox_Packages.PickedupBy}} <> '' and {0}", obj.ReportFormula)
                 End If
-                ShipRiteReports._LocalReport.Execute_ODBC(obj)
+                RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If
             obj = Nothing
         Catch ex As Exception
@@ -715,7 +715,7 @@ Public Class PackageReports
     Private Sub lklPOD_byCarrier_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklPOD_byCarrier.LinkClicked
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim obj As New ShipRiteReports._ReportObject
+            Dim obj As New RaldeViaReports._ReportObject
             DbCode.ReportsDb.Get_ReportPrinterName("ReportPrinter", obj.PrinterName)
             CommonMsgBox._ReportPreviewDialog.Open_ReportPreviewDialog(obj.PrinterName)
             If CommonMsgBox._ReportPreviewDialog.DialogResult = Windows.Forms.DialogResult.Abort Then Exit Sub
@@ -730,7 +730,7 @@ Public Class PackageReports
                 Else
                     obj.ReportFormula = String.Format("{{Mailbox_Packages.PickedupBy}} <> '' and {0} and {{Mailbox_Packages.CarrierName}} = '{1}'", obj.ReportFormula, cmdCarrierName.Text.Replace("'", "''"))
                 End If
-                ShipRiteReports._LocalReport.Execute_ODBC(obj)
+                RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If
             obj = Nothing
         Catch ex As Exception
@@ -743,7 +743,7 @@ Public Class PackageReports
     Private Sub lklPOD_byPickupPerson_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklPOD_byPickupPerson.LinkClicked
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim obj As New ShipRiteReports._ReportObject
+            Dim obj As New RaldeViaReports._ReportObject
             DbCode.ReportsDb.Get_ReportPrinterName("ReportPrinter", obj.PrinterName)
             CommonMsgBox._ReportPreviewDialog.Open_ReportPreviewDialog(obj.PrinterName)
             If CommonMsgBox._ReportPreviewDialog.DialogResult = Windows.Forms.DialogResult.Abort Then Exit Sub
@@ -760,7 +760,7 @@ Public Class PackageReports
                     ' formula.
                     obj.ReportFormula = String.Format("{{Mailbox_Packages.PickedupBy}} = '{1}' and {0}", obj.ReportFormula, cmbPOD_byCustomer.Text.Replace("'", "''"))
                 End If
-                ShipRiteReports._LocalReport.Execute_ODBC(obj)
+                RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If
             obj = Nothing
         Catch ex As Exception
@@ -807,7 +807,7 @@ Public Class PackageReports
     ''' cursor.
     ''' </summary>
     Private Sub report_POD_byTrackingNo()
-        Dim obj As New ShipRiteReports._ReportObject
+        Dim obj As New RaldeViaReports._ReportObject
         DbCode.ReportsDb.Get_ReportPrinterName("ReportPrinter", obj.PrinterName)
         CommonMsgBox._ReportPreviewDialog.Open_ReportPreviewDialog(obj.PrinterName)
         ' Unlike the link handlers, this uses a nested If instead of Exit Sub, so obj is cleared
@@ -827,7 +827,7 @@ Public Class PackageReports
                 End If
                 ' Prints the final formula for debugging before the report runs.
                 CommonCode._Debug.Print_(obj.ReportFormula)
-                ShipRiteReports._LocalReport.Execute_ODBC(obj)
+                RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If
         End If
         obj = Nothing
