@@ -35,7 +35,7 @@ Namespace ShipAddressEntry
                 Dim found As New List(Of _baseContact)
                 AddHandler boxes(0).TextChanged,
                     Sub()
-                        If Not matches.Visible Then Return
+                        If Not properties.IsShow_AddressMatches Then Return
                         matches.Items.Clear()
                         found.Clear()
                         Dim reader As DbDataReader = Nothing
