@@ -529,7 +529,7 @@ Public Class CustomerPickup
         If 0 <> txtPickedupBy.Text.Length Then
             If lvPackages.CheckedItems IsNot Nothing AndAlso 0 < lvPackages.CheckedItems.Count Then
                 ''Continue to checkout and sign!
-                For Each lvItem As ListViewItem In lvPackages.CheckedItems
+                For Each lvItem As ListViewItem In New ArrayList(lvPackages.CheckedItems)
                     If save_Package(lvItem, reason) Then
                         lvPackages.Items(lvItem.Index).Remove()
                         count_List()
@@ -805,7 +805,7 @@ Public Class CustomerPickup
     Private Sub cmdReturnToDriver_Click(sender As Object, e As EventArgs) Handles cmdReturnToDriver.Click
         Try
             If lvPackages.CheckedItems IsNot Nothing AndAlso 0 < lvPackages.CheckedItems.Count Then
-                For Each lvItem As ListViewItem In lvPackages.CheckedItems
+                For Each lvItem As ListViewItem In New ArrayList(lvPackages.CheckedItems)
                     ' ReturnToDriver is not disposed here, so the same default instance is shown
                     ' for every checked row.
                     ReturnToDriver.lvItem = lvItem

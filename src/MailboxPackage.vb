@@ -801,7 +801,7 @@ Partial Public Class MailboxPackage
     ''' </summary>
     Private Function save_Packages() As Boolean
 
-        For Each lvItem As ListViewItem In Me.lvPackages.Items
+        For Each lvItem As ListViewItem In New ArrayList(Me.lvPackages.Items)
             If (save_Package(lvItem)) Then
                 Me.lvPackages.Items(lvItem.Index).Remove()
             End If

@@ -119,4 +119,144 @@ Public Class CheckInTests
 
         Assert.Equal({"123456789012|Wet|1", "0", "||"}, seen)
     End Sub
+
+    <Fact>
+    Public Sub AddingAPackage_PrintsTheNoticeItsLabelAndThePackageLabelMarkedExpired()
+        Workspace.Settings.PrintNotice_Checked = True
+        Workspace.Settings.PackageLabel_Checked = True
+        Dim printouts As New Printouts
+        Dim ui As New Ui
+        ui.Then_(Sub(screen As MailboxPackage)
+                     lookup(screen, "102")
+                     screen.txtLocation.Text = "Shelf 9"
+                     scan(screen, "1Z999AA10123456784")
+                     screen.Close()
+                 End Sub)
+        ui.FromLauncher(Function(launcher) launcher.cmdOpenMailbox)
+
+        Dim texts As List(Of String) = printouts.Texts(3)
+        Assert.Equal(3, texts.Count)
+        Assert.All(texts, Sub(text) Assert.Matches("Mailbox #: 102 +Tom Zhang[\s\S]*UPS: 1Z999AA10123456784[\s\S]*Location: Shelf 9", text))
+        Assert.Single(texts, Function(text) text.Contains("Corner Mail Center") AndAlso text.Contains("12 Main Street"))
+        Assert.Single(texts, Function(text) text.Contains("MAILBOX EXPIRED"))
+    End Sub
+
+    <Fact>
+    Public Sub PrintingWithZeroCopies_PrintsNothing()
+        Workspace.Settings.PrintNotice_Checked = True
+        Workspace.Settings.JobPrintNotice_ReceiptPrinter_Copies = 0
+        Dim printouts As New Printouts
+        Dim ui As New Ui
+        ui.Then_(Sub(screen As MailboxPackage)
+                     lookup(screen, "101")
+                     scan(screen, "1Z999AA10123456784")
+                     screen.Close()
+                 End Sub)
+        ui.FromLauncher(Function(launcher) launcher.cmdOpenMailbox)
+
+        Assert.StartsWith("PACKAGE NOTICE - Corner Mail Center", Assert.Single(printouts.Texts(1)).Trim())
+    End Sub
+
+    <Fact>
+    Public Sub ProcessAndSave_MailsEachRecipientItsPackages_TextsThePhones_AndSavesTheRows()
+        Dim status As String = Nothing
+        Using server As New MailServer
+            Workspace.SetEmailServer("c:\Network\PN101\data", server.Port)
+            Dim ui As New Ui
+            ui.Then_(Sub(center As PackageProcessingCenter)
+                         center.cmdPackageProcessing.PerformClick()
+                         center.Close()
+                     End Sub).Then_(
+                     Sub(screen As MailboxPackage)
+                         screen.chkSendEmails.Checked = True
+                         screen.chkSendSMS.Checked = True
+                         lookup(screen, "101")
+                         scan(screen, "1Z999AA10123456784")
+                         scan(screen, "123456789012")
+                         lookup(screen, "102")
+                         scan(screen, "9400100000000000000000")
+                         screen.cmdProcess.PerformClick()
+                         status = String.Join("|", screen.lblEmailSendStatus.Text, screen.lblSMSSendStatus.Text, screen.lvPackages.Items.Count)
+                         screen.Close()
+                     End Sub).Answer("Saved and Processed!")
+            ui.FromLauncher(Function(launcher) launcher.cmdProcessingCenter)
+
+            Assert.Equal("Email Successful !!!|SMS Successful !!!|0", status)
+            Assert.Equal({"maria@example.com", "tom@example.com", "5552013344@vtext.com", "5553017788@txt.att.net"}, server.Messages.Select(Function(m) m.Key))
+            Assert.Matches("Subject: You have a package in your Mailbox[\s\S]*Dear Maria Rossi,[\s\S]*1Z999AA10123456784[\s\S]*123456789012", server.Messages(0).Value)
+            Assert.DoesNotContain("9400100000000000000000", server.Messages(0).Value)
+            Assert.Contains("Corner Mail Center: Tom Zhang, you have a package to pick up. USPS  9400100000000000000000", server.Messages(3).Value)
+        End Using
+        Assert.Equal("101|Maria Rossi|UPS|Mailbox Holder|Jordan;101|Maria Rossi|FedEx|Mailbox Holder|Jordan;102|Tom Zhang|USPS|Mailbox Holder|Jordan",
+                     Workspace.Execute(Workspace.CenterPackagesDb, "SELECT group_concat(MailboxNo || '|' || MailboxName || '|' || CarrierName || '|' || PackageClass || '|' || Clerk, ';') FROM Mailbox_Packages"))
+    End Sub
+
+    <Fact>
+    Public Sub ProcessAndSave_UploadsFedExRowsFirst_AndLeavesARefusedOneRedAndUnsaved()
+        Workspace.Execute(Workspace.MainDb, "UPDATE Setup SET FedExWebEnabled = 1, FedExHALEnabled = 1")
+        Dim left As String = Nothing
+        Dim ui As New Ui
+        ui.Then_(Sub(screen As MailboxPackage)
+                     lookup(screen, "101")
+                     scan(screen, "123456789012")
+                     screen.optFedEx.PerformClick()
+                     scan(screen, "ABC123")
+                     screen.cmdProcess.PerformClick()
+                     left = String.Join("|", Rows(screen.lvPackages).Single(), screen.lvPackages.Items(0).ForeColor.Name)
+                     screen.Close()
+                 End Sub).Click("Save").Answer("FedEx Web Server").Answer("Failed to Process!")
+        ui.FromLauncher(Function(launcher) launcher.cmdOpenMailbox)
+
+        Assert.Equal("101|FedEx|ABC123|||Red", left)
+        Assert.Equal("123456789012|0|Mailbox Holder", Workspace.Execute(Workspace.PackagesDb, "SELECT TrackingNo || '|' || IsGround || '|' || PackageClass FROM Mailbox_Packages"))
+        Assert.Contains("<ServiceCode>FedEx Express</ServiceCode>", File.ReadAllText("c:\raldevia\PublishDeliveryEvent_123456789012_Reply.xml"))
+        Assert.Contains("<Alert>Invalid FedEx tracking number.</Alert>", File.ReadAllText("c:\raldevia\TransferAcceptance_ABC123_Reply.xml"))
+    End Sub
+
+    <Fact>
+    Public Sub ProcessAndSave_ShowsTheSignatureSheetOfTheList()
+        Dim lines As New List(Of String)
+        Dim ui As New Ui
+        ui.Then_(Sub(screen As MailboxPackage)
+                     screen.chkSignatureSheet.Checked = True
+                     lookup(screen, "101")
+                     screen.txtLocation.Text = "Shelf 3"
+                     scan(screen, "1Z999AA10123456784")
+                     screen.cmdProcess.PerformClick()
+                     screen.Close()
+                 End Sub).Report(lines).Answer("Saved and Processed!")
+        ui.FromLauncher(Function(launcher) launcher.cmdOpenMailbox)
+
+        Assert.Equal({"SignatureSheet.rpt", "Corner Mail Center", "12 Main Street", "Springfield, IL 62701", "", "101 | Maria Rossi | UPS | 1Z999AA10123456784 | Shelf 3"}, lines)
+    End Sub
+
+    <Fact>
+    Public Sub SetupButtons_ChangePrintersAndEmailSetup_OpenReports_AndTheOptionsAreRemembered()
+        Workspace.Settings.JobPackageLabel_LabelPrinter_Copies = 0
+        Dim opened As String = Nothing
+        Dim ui As New Ui
+        Dim copies As Action(Of Form) = Sub(setup) setup.Controls.OfType(Of NumericUpDown)().First().Value = 2
+        ui.Then_(Sub(screen As MailboxPackage)
+                     screen.cmdPrinterSetup_PrintNotice.PerformClick()
+                     screen.cmdPrinterSetup_SignatureSheet.PerformClick()
+                     screen.chkPackageLabel.Checked = True
+                     screen.cmdEmailSetup.PerformClick()
+                     screen.cmdReports.PerformClick()
+                     screen.chkSendSMS.Checked = True
+                     screen.Close()
+                 End Sub).Click("OK", copies).Click("Cancel", copies).Click("OK", copies) _
+                 .Click("OK", Sub(setup) setup.Controls.OfType(Of TextBox)().First().Text = "mail.example.test") _
+                 .Then_(Sub(reports)
+                            opened = reports.Name
+                            reports.Close()
+                        End Sub)
+        ui.FromLauncher(Function(launcher) launcher.cmdOpenMailbox)
+
+        With Workspace.Settings
+            Assert.Equal({2, 1, 1, 2}, {.JobPrintNotice_ReceiptPrinter_Copies, .JobPrintNotice_LabelPrinter_Copies, .JobSignatureSheet_LaserPrinter_Copies, .JobPackageLabel_LabelPrinter_Copies})
+            Assert.Equal({True, True, False}, {.PackageLabel_Checked, .SMS_Checked, .Email_Checked})
+        End With
+        Assert.Equal({"mail.example.test", "25", ""}, File.ReadAllLines("c:\raldevia\EmailSetup.txt"))
+        Assert.Equal("PackageReports", opened)
+    End Sub
 End Class

@@ -48,6 +48,16 @@ Public Class Ui
             End Sub)
     End Sub
 
+    ''' <summary>Queues the report preview dialog's answer, then, for Preview, the lines of the report shown.</summary>
+    Public Function Report(ByVal lines As List(Of String), Optional ByVal choice As String = "Preview") As Ui
+        Click(choice)
+        If choice <> "Preview" Then Return Me
+        Return Then_(Sub(preview As PrintPreviewDialog)
+                         lines.AddRange(CType(preview.Document, RaldeViaReports._ReportDocument).Lines)
+                         preview.Close()
+                     End Sub)
+    End Function
+
     Public Sub Run(ByVal scenario As Action)
         Dim failure As Exception = Nothing
         Dim thread As New Thread(
