@@ -1,6 +1,5 @@
 -- The packages database: the module's own table, one row for each package checked in. A package
 -- is on hand until PickedupDate is set; CustomerPickup writes that date as text.
-PRAGMA journal_mode = WAL;
 CREATE TABLE Mailbox_Packages (
     PackageID INTEGER PRIMARY KEY AUTOINCREMENT,
     MailboxNo INTEGER,

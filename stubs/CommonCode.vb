@@ -28,9 +28,9 @@ Namespace CommonCode
     End Module
 
     Public Module _Date
-        ''' <summary>Whole days from date1 to date2, counted across midnights.</summary>
+        ''' <summary>Days from the day of date1 to the day of date2, whatever their times.</summary>
         Public Function Diff_Dates(ByVal date1 As Object, ByVal date2 As Object) As Long
-            Return DateDiff(DateInterval.Day, CDate(date1), CDate(date2))
+            Return DateDiff(DateInterval.Day, CDate(date1).Date, CDate(date2).Date)
         End Function
 
         Public Function IsDate_(ByVal value As Object) As Boolean

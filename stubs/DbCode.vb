@@ -10,7 +10,7 @@ Namespace DbCode
 
     Friend Module _Sqlite
         Private Function open_Command(ByVal path2db As String, ByVal sql As String, ByVal values() As Object) As SqliteCommand
-            Dim connection As New SqliteConnection("Data Source=" & path2db & ";FailIfMissing=True")
+            Dim connection As New SqliteConnection("Data Source=" & path2db & ";FailIfMissing=True;Journal Mode=WAL")
             connection.Open()
             Dim command As SqliteCommand = connection.CreateCommand()
             command.CommandText = sql

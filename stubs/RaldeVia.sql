@@ -1,7 +1,6 @@
 -- Stand-in for the host program's main database: its mailboxes, their holders, its contacts and
 -- the store's setup, as the DbCode stand-in reads them, with small sample data. Dates count from
 -- the day the database is made: box 101 is rented, 102 has expired, 103 is not rented.
-PRAGMA journal_mode = WAL;
 CREATE TABLE Mailbox (MboxNo INTEGER PRIMARY KEY, MboxName TEXT, Rented BOOLEAN, ExpirationDate DATETIME);
 CREATE TABLE MailboxNames (ID INTEGER PRIMARY KEY, MboxNo INTEGER, MboxName TEXT, MboxEmail TEXT, CellPhone TEXT, CellDomain TEXT);
 CREATE TABLE Contacts (ContactID INTEGER PRIMARY KEY, CompanyName TEXT, Email TEXT, CellPhone TEXT, CellDomain TEXT, Country TEXT);

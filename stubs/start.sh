@@ -10,7 +10,7 @@ top=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build "$top/src/MailBox.vbproj" -nologo -v q
 mkdir -p "$top/run" && cd "$top/run"
 
-make_db() { [ -f "$1" ] || sqlite3 "$1" < "$2" >/dev/null; }
+make_db() { [ -f "$1" ] || sqlite3 "$1" < "$2"; }
 for folder in 'c:\raldevia' 'c:\Network\PN101\data'; do
     make_db "$folder\\RaldeVia.mdb" "$top/stubs/RaldeVia.sql"
     make_db "$folder\\RaldeVia_MailboxPackages.mdb" "$top/src/RaldeVia_MailboxPackages.sql"

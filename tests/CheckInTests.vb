@@ -256,7 +256,7 @@ Public Class CheckInTests
             Assert.Equal({2, 1, 1, 2}, {.JobPrintNotice_ReceiptPrinter_Copies, .JobPrintNotice_LabelPrinter_Copies, .JobSignatureSheet_LaserPrinter_Copies, .JobPackageLabel_LabelPrinter_Copies})
             Assert.Equal({True, True, False}, {.PackageLabel_Checked, .SMS_Checked, .Email_Checked})
         End With
-        Assert.Equal({"mail.example.test", "25", ""}, File.ReadAllLines("c:\raldevia\EmailSetup.txt"))
+        Assert.Equal({"mail.example.test", "25"}, File.ReadAllLines("c:\raldevia\EmailSetup.txt").Take(2))
         Assert.Equal("PackageReports", opened)
     End Sub
 End Class

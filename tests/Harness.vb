@@ -76,7 +76,7 @@ Public Class Ui
         thread.Start()
         If Not thread.Join(TimeSpan.FromSeconds(120)) Then errors.Add("scenario timed out")
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
-        Assert.Empty(errors)
+        If 0 < errors.Count Then Throw New Xunit.Sdk.XunitException(String.Join(vbLf, errors))
         Assert.Empty(steps)
     End Sub
 
@@ -196,7 +196,7 @@ Public Class Workspace
 
     ''' <summary>Runs SQL on a database of the folder and returns the first value.</summary>
     Public Shared Function Execute(ByVal db As String, ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Using connection As New SqliteConnection("Data Source=" & db), command As SqliteCommand = connection.CreateCommand()
+        Using connection As New SqliteConnection("Data Source=" & db & ";Journal Mode=WAL"), command As SqliteCommand = connection.CreateCommand()
             connection.Open()
             command.CommandText = sql
             For i As Integer = 0 To values.Length - 1
