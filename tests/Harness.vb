@@ -184,6 +184,7 @@ Public Class Workspace
             .JobPackageLabel_LabelPrinter_Copies = 1 : .JobSignatureSheet_LaserPrinter_Copies = 1
             .PrintNotice_Checked = False : .PackageLabel_Checked = False : .SignatureSheet_Checked = False
             .Email_Checked = False : .SMS_Checked = False
+            .PackageReportFromDate_Checked = False : .PackageReportToDate_Checked = False : .PackageReport_RemeberDates = False
         End With
     End Sub
 
