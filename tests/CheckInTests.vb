@@ -197,20 +197,60 @@ Public Class CheckInTests
         Dim left As String = Nothing
         Dim ui As New Ui
         ui.Then_(Sub(screen As MailboxPackage)
-                     lookup(screen, "101")
+                     lookup(screen, String.Empty)
+                     screen.chkFedEx_HAL.Checked = True
+                     screen.txtMailboxName.Text = "Nora Quinn"
                      scan(screen, "123456789012")
                      screen.optFedEx.PerformClick()
                      scan(screen, "ABC123")
                      screen.cmdProcess.PerformClick()
                      left = String.Join("|", Rows(screen.lvPackages).Single(), screen.lvPackages.Items(0).ForeColor.Name)
+                     screen.lvPackages.Items(0).Selected = True
+                     screen.cmdClearCurrent.PerformClick()
+                     screen.chkFedEx_HAL.Checked = False
+                     lookup(screen, "101")
+                     scan(screen, "111111111111")
+                     screen.cmdProcess.PerformClick()
                      screen.Close()
-                 End Sub).Click("Save").Answer("FedEx Web Server").Answer("Failed to Process!")
+                 End Sub).Answer("FedEx Web Server").Answer("Failed to Process!").Click("Save").Answer("Saved and Processed!")
         ui.FromLauncher(Function(launcher) launcher.cmdOpenMailbox)
 
-        Assert.Equal("101|FedEx|ABC123|||Red", left)
-        Assert.Equal("123456789012|0|Mailbox Holder", Workspace.Execute(Workspace.PackagesDb, "SELECT TrackingNo || '|' || IsGround || '|' || PackageClass FROM Mailbox_Packages"))
-        Assert.Contains("<ServiceCode>FedEx Express</ServiceCode>", File.ReadAllText("c:\raldevia\PublishDeliveryEvent_123456789012_Reply.xml"))
+        Assert.Equal("0|FedEx|ABC123|||Red", left)
+        Assert.Equal("123456789012|0|FedEx Hold At Location;111111111111|0|Mailbox Holder",
+                     Workspace.Execute(Workspace.PackagesDb, "SELECT group_concat(TrackingNo || '|' || IsGround || '|' || PackageClass, ';') FROM Mailbox_Packages"))
+        Assert.Contains("<ServiceCode>FedEx Express</ServiceCode>", File.ReadAllText("c:\raldevia\TransferAcceptance_123456789012_Reply.xml"))
+        Assert.False(File.Exists("c:\raldevia\PublishDeliveryEvent_123456789012_Reply.xml"))
+        Assert.Contains("<Alert />", File.ReadAllText("c:\raldevia\PublishDeliveryEvent_111111111111_Reply.xml"))
         Assert.Contains("<Alert>Invalid FedEx tracking number.</Alert>", File.ReadAllText("c:\raldevia\TransferAcceptance_ABC123_Reply.xml"))
+    End Sub
+
+    <Fact>
+    Public Sub Scan_KnowsEachCarriersNumbers_AndCutsRawScans()
+        Dim scans()() As String = {
+            New String() {"1Z999AA10123456784", "UPS", "1Z999AA10123456784"},
+            New String() {"123456789012", "FedEx", "123456789012"},
+            New String() {"123456789012345", "FedEx", "123456789012345"},
+            New String() {"9612019123456789012345", "FedEx", "123456789012345"},
+            New String() {"1001901781330001150000286486431930", "FedEx", "286486431930"},
+            New String() {"9400100000000000000000", "USPS", "9400100000000000000000"},
+            New String() {"420123459400100000000000000001", "USPS", "9400100000000000000001"},
+            New String() {"EC123456789US", "USPS", "EC123456789US"},
+            New String() {"1234567890", "DHL", "1234567890"},
+            New String() {"12345", "", "12345"}}
+        Dim seen As New List(Of String)
+        Dim ui As New Ui
+        ui.Then_(Sub(screen As MailboxPackage)
+                     lookup(screen, "101")
+                     For Each number() As String In scans
+                         scan(screen, number(0))
+                         seen.Add(If(screen.lvPackages.Items.Count = 0, "|" & number(0), screen.lvPackages.Items(0).SubItems(1).Text & "|" & screen.lvPackages.Items(0).SubItems(2).Text))
+                         screen.lvPackages.Items.Clear()
+                     Next
+                     screen.Close()
+                 End Sub).Answer("Cannot identify carrier!")
+        ui.FromLauncher(Function(launcher) launcher.cmdOpenMailbox)
+
+        Assert.Equal(scans.Select(Function(number) number(1) & "|" & number(2)), seen)
     End Sub
 
     <Fact>

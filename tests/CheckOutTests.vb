@@ -111,8 +111,10 @@ Public Class CheckOutTests
         check_Out(New Ui, Sub(screen)
                               Enter(screen.txtPackageTrackingNo, "123456789012")
                               screen.cmdPickedup.PerformClick()
+                              screen.cmdPickedup.PerformClick()
                           End Sub,
-                  Sub(dialogs) dialogs.Then_(Sub(disclaimer As AdultSigDisclaimer)
+                  Sub(dialogs) dialogs.Then_(Sub(disclaimer As AdultSigDisclaimer) disclaimer.cmdNonAdult.PerformClick()) _
+                                      .Answer("Adult Signature Required!").Then_(Sub(disclaimer As AdultSigDisclaimer)
                                                  disclaimer.txtRemarks.Text = "Age 30"
                                                  disclaimer.cmdAdult.PerformClick()
                                              End Sub).Click("Save").Answer("Saved!"))
@@ -168,5 +170,17 @@ Public Class CheckOutTests
         Assert.DoesNotContain("9400100000000000000000", notice)
         Assert.Equal(String.Format("101 | Maria Rossi | UPS | 1Z999AA10123456784 | {0:d} 00:00:00 | Box | Shelf A", Date.Today), lines.Last())
         Assert.Equal("PackageReports", opened)
+    End Sub
+    <Fact>
+    Public Sub Refused_IsNotSavedWhenThePadIsCancelled()
+        Workspace.AddPackage(db, 101, "Maria Rossi", "UPS", "1Z999AA10123456784")
+        Dim notes As String = Nothing
+        check_Out(New Ui, Sub(screen)
+                              Enter(screen.txtMailboxNo, "101")
+                              screen.cmdRefused.PerformClick()
+                              notes = screen.txtCheckOutNotes.Text & "|" & screen.lvPackages.Items.Count
+                          End Sub, Sub(dialogs) dialogs.Click("Submit").Click("Cancel"))
+        Assert.Equal("|1", notes)
+        Assert.Equal("|0||", stored("1Z999AA10123456784"))
     End Sub
 End Class

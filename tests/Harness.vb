@@ -183,7 +183,7 @@ Public Class Workspace
             .JobPrintNotice_ReceiptPrinter_Copies = 1 : .JobPrintNotice_LabelPrinter_Copies = 1
             .JobPackageLabel_LabelPrinter_Copies = 1 : .JobSignatureSheet_LaserPrinter_Copies = 1
             .PrintNotice_Checked = False : .PackageLabel_Checked = False : .SignatureSheet_Checked = False
-            .Email_Checked = False : .SMS_Checked = False
+            .Email_Checked = False : .SMS_Checked = False : .Email_Checked_MbHolder = True : .SMS_Checked_MbHolder = False
             .PackageReportFromDate_Checked = False : .PackageReportToDate_Checked = False : .PackageReport_RemeberDates = False
         End With
     End Sub
