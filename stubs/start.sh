@@ -20,5 +20,6 @@ done
 make_db 'c:\raldevia\Reports.mdb' "$top/stubs/Reports.sql"
 
 pgrep -x cupsd >/dev/null || cupsd
+until lpstat -r | grep -qx "scheduler is running"; do sleep 0.5; done
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd
 exec mono "$top/src/bin/Debug/net48/MailBox.exe"

@@ -5,6 +5,7 @@ set -eo pipefail
 cd "$(dirname "$0")"
 dotnet build MailBox.Tests.vbproj -nologo -v q
 pgrep -x cupsd >/dev/null || cupsd
+until lpstat -r | grep -qx "scheduler is running"; do sleep 0.5; done
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
 runner=$(find "$(dotnet nuget locals global-packages -l | sed 's/^[^/]*//')/xunit.runner.console/2.9.3" -path '*net48*' -name xunit.console.exe | head -n 1)
 # Mono's X11 driver reports errors on windows already destroyed; those reports are left out.
