@@ -10,4 +10,5 @@ lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups
 runner=$(find "$(dotnet nuget locals global-packages -l | sed 's/^[^/]*//')/xunit.runner.console/2.9.3" -path '*net48*' -name xunit.console.exe | head -n 1)
 # Mono's X11 driver reports errors on windows already destroyed; those reports are left out.
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/MailBox.Tests.dll -parallel none -noshadow "$@" 2>&1 |
-    awk '/^X11 Error encountered/ { skip = 1 } skip && /^$/ { skip = 0; next } !skip'
+    awk '/^X11 Error encountered/ { skip = 1 } skip && /^$/ { skip = 0; next } !skip
+         / Total: [0-9]+, Errors: / { gsub(/,/, ""); print $3 - $5 - $7 - $9 " passed, " $5 + $7 " failed" }'
