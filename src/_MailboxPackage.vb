@@ -25,23 +25,22 @@ Public Module _MailboxPackage
     ''' <summary>Check In Package, with the packages and reports databases beside the main one.</summary>
     Public Sub Open_MailboxesForm(ByVal pathToMainDb As String)
         Dim folder As String = _Files.Get_DirName(pathToMainDb)
-        set_Databases(pathToMainDb, folder & "\RaldeVia_MailboxPackages.mdb", folder & "\Reports.mdb")
-        MailboxPackage.ShowDialog()
-        MailboxPackage.Dispose()
+        open_Screen(MailboxPackage, pathToMainDb, folder & "\RaldeVia_MailboxPackages.mdb", folder & "\Reports.mdb", Clerk)
     End Sub
 
     Public Sub Open_PackageProcessingCenter(ByVal pathToMainDb As String, ByVal pathToPackagesDb As String, ByVal pathToReportsDb As String, ByVal loggedInUser As String)
-        set_Databases(pathToMainDb, pathToPackagesDb, pathToReportsDb)
-        Clerk = loggedInUser
-        PackageProcessingCenter.ShowDialog()
-        PackageProcessingCenter.Dispose()
+        open_Screen(PackageProcessingCenter, pathToMainDb, pathToPackagesDb, pathToReportsDb, loggedInUser)
     End Sub
 
     Public Sub Open_EmailBoxHolder(ByVal pathToMainDb As String, ByVal pathToPackagesDb As String, ByVal pathToReportsDb As String, ByVal loggedInUser As String)
+        open_Screen(EmailBoxHolder, pathToMainDb, pathToPackagesDb, pathToReportsDb, loggedInUser)
+    End Sub
+
+    Private Sub open_Screen(ByVal screen As Form, ByVal pathToMainDb As String, ByVal pathToPackagesDb As String, ByVal pathToReportsDb As String, ByVal loggedInUser As String)
         set_Databases(pathToMainDb, pathToPackagesDb, pathToReportsDb)
         Clerk = loggedInUser
-        EmailBoxHolder.ShowDialog()
-        EmailBoxHolder.Dispose()
+        screen.ShowDialog()
+        screen.Dispose()
     End Sub
 
     ''' <summary>

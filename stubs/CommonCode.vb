@@ -107,9 +107,7 @@ Namespace CommonCode
     ''' field (later calls' table names are ignored), and the call with isLast returns the SQL.
     ''' </summary>
     Public Class sqlINSERT
-        Public Const TXT_ As Integer = 0
-        Public Const NUM_ As Integer = 1
-        Public Const DTE_ As Integer = 2
+        Inherits _sqlValue
 
         Private table As String
         Private ReadOnly fields As New List(Of String)
@@ -126,9 +124,7 @@ Namespace CommonCode
 
     ''' <summary>Same as sqlINSERT for one UPDATE; the call with isFirst also gives the WHERE.</summary>
     Public Class sqlUpdate
-        Public Const TXT_ As Integer = 0
-        Public Const NUM_ As Integer = 1
-        Public Const DTE_ As Integer = 2
+        Inherits _sqlValue
 
         Private table As String
         Private where As String
@@ -142,15 +138,20 @@ Namespace CommonCode
         End Function
     End Class
 
-    Friend Module _SqlValue
+    ''' <summary>The value types of the statement builders and how each is written.</summary>
+    Public MustInherit Class _sqlValue
+        Public Const TXT_ As Integer = 0
+        Public Const NUM_ As Integer = 1
+        Public Const DTE_ As Integer = 2
+
         ''' <summary>Text quoted with its quotes doubled, a number as given, a date as ISO text.</summary>
-        Friend Function sqlValue(ByVal value As String, ByVal valueType As Integer) As String
+        Protected Shared Function sqlValue(ByVal value As String, ByVal valueType As Integer) As String
             Select Case valueType
-                Case sqlINSERT.NUM_ : Return value
-                Case sqlINSERT.DTE_ : Return "'" & CDate(value).ToString("yyyy-MM-dd HH:mm:ss") & "'"
+                Case NUM_ : Return value
+                Case DTE_ : Return "'" & CDate(value).ToString("yyyy-MM-dd HH:mm:ss") & "'"
                 Case Else : Return "'" & If(value, "").Replace("'", "''") & "'"
             End Select
         End Function
-    End Module
+    End Class
 
 End Namespace

@@ -74,7 +74,7 @@ Namespace RaldeViaReports
         Private Shared Sub run(ByVal report As _ReportObject, ByVal document As _ReportDocument)
             Using document
                 If report.IsPreviewReport Then
-                    Using preview As New PrintPreviewDialog With {.Document = document, .Text = report.ReportName}
+                    Using preview As New PrintPreviewDialog With {.Document = document, .Text = report.ReportName, .WindowState = FormWindowState.Maximized}
                         preview.ShowDialog()
                     End Using
                 Else
