@@ -26,7 +26,7 @@ Friend Module _Dialog
         For Each name As String In PrinterSettings.InstalledPrinters
             printers.Items.Add(name)
         Next
-        printers.SelectedIndex = Math.Min(printers.Items.IndexOf(printerName), printers.Items.Count - 1)
+        printers.SelectedIndex = printers.Items.IndexOf(printerName)
         If printers.SelectedIndex < 0 AndAlso 0 < printers.Items.Count Then printers.SelectedIndex = 0
         Return printers
     End Function

@@ -35,25 +35,25 @@ Namespace EmailNotification
 
         ''' <summary>One message to each recipient, listing its packages. True when every message went.</summary>
         Public Shared Function Send_NotificationEmail(ByVal recipients As List(Of _EmailMboxPackageItems), ByVal templateName As String, ByVal folder As String) As Boolean
-            Dim isSent As Boolean = True
+            Dim messages As New List(Of Tuple(Of String, String, List(Of String)))
             For Each recipient As _EmailMboxPackageItems In recipients
                 Dim lines As New List(Of String)
                 For Each package As _EmailMboxPackageItem In recipient.PackageItems
                     lines.Add(package_Line(package.Carrier, package.TrackingNo, package.Location, package.Notes))
                 Next
-                isSent = send(recipient.EmailTo, recipient.CustomerName, lines, templateName, folder) And isSent
+                messages.Add(Tuple.Create(recipient.EmailTo, recipient.CustomerName, lines))
             Next
-            Return isSent
+            Return send(messages, templateName, folder)
         End Function
 
         ''' <summary>One message for each package of the collection (of _EmailPackage).</summary>
         Public Shared Function Send_NotificationEmail(ByVal packages As Collection, ByVal templateName As String, ByVal folder As String) As Boolean
-            Dim isSent As Boolean = True
+            Dim messages As New List(Of Tuple(Of String, String, List(Of String)))
             For Each package As _EmailPackage In packages
                 Dim lines As New List(Of String) From {package_Line(package.Carrier, package.TrackingNo, package.Location, package.Notes)}
-                isSent = send(package.EmailTo, package.CustomerName, lines, templateName, folder) And isSent
+                messages.Add(Tuple.Create(package.EmailTo, package.CustomerName, lines))
             Next
-            Return isSent
+            Return send(messages, templateName, folder)
         End Function
 
         ''' <summary>A dialog for the SMTP host, port and sender address, kept in the folder given.</summary>
@@ -87,31 +87,46 @@ Namespace EmailNotification
         End Function
 
         ''' <summary>
-        ''' Fills the template (an .rtf one is read as its text) with the customer, the store and the
-        ''' package lines, and sends it; the subject is the template's name.
+        ''' Sends each message (recipient, customer name, package lines): the template, an .rtf one
+        ''' read as its text, filled with the customer, the store and the package lines, under the
+        ''' template's name as subject. True when every message went.
         ''' </summary>
-        Private Shared Function send(ByVal emailTo As String, ByVal customerName As String, ByVal lines As List(Of String), ByVal templateName As String, ByVal folder As String) As Boolean
+        Private Shared Function send(ByVal messages As List(Of Tuple(Of String, String, List(Of String))), ByVal templateName As String, ByVal folder As String) As Boolean
+            If 0 = messages.Count Then Return True
+            Dim template As String
+            Dim setup() As String
+            Dim client As SmtpClient
             Try
-                Dim body As String = File.ReadAllText(folder & "\" & templateName)
+                setup = read_Setup(folder)
+                client = New SmtpClient(setup(0), CInt(setup(1)))
+                template = File.ReadAllText(folder & "\" & templateName)
                 If templateName.EndsWith(".rtf", StringComparison.OrdinalIgnoreCase) Then
                     Using rtf As New RichTextBox
-                        rtf.Rtf = body
-                        body = rtf.Text
+                        rtf.Rtf = template
+                        template = rtf.Text
                     End Using
                 End If
-                body = body.Replace("[CustomerName]", customerName).Replace("[Packages]", String.Join(vbCrLf, lines)) _
-                           .Replace("[StoreName]", StoreOwner.CompanyName).Replace("[StoreAddress]", StoreOwner.Addr1 & ", " & StoreOwner.CityStateZip) _
-                           .Replace("[StorePhone]", StoreOwner.Tel)
-                Dim setup() As String = read_Setup(folder)
-                Using client As New SmtpClient(setup(0), CInt(setup(1))),
-                      message As New MailMessage(setup(2), emailTo, Path.GetFileNameWithoutExtension(templateName), body)
-                    client.Send(message)
-                End Using
-                Return True
             Catch ex As Exception
                 Debug.WriteLine(ex.Message)
                 Return False
             End Try
+            template = template.Replace("[StoreName]", StoreOwner.CompanyName).Replace("[StoreAddress]", StoreOwner.Addr1 & ", " & StoreOwner.CityStateZip) _
+                               .Replace("[StorePhone]", StoreOwner.Tel)
+            Dim isSent As Boolean = True
+            Using client
+                For Each message As Tuple(Of String, String, List(Of String)) In messages
+                    Try
+                        Dim body As String = template.Replace("[CustomerName]", message.Item2).Replace("[Packages]", String.Join(vbCrLf, message.Item3))
+                        Using mail As New MailMessage(setup(2), message.Item1, Path.GetFileNameWithoutExtension(templateName), body)
+                            client.Send(mail)
+                        End Using
+                    Catch ex As Exception
+                        Debug.WriteLine(ex.Message)
+                        isSent = False
+                    End Try
+                Next
+            End Using
+            Return isSent
         End Function
     End Class
 
