@@ -179,6 +179,7 @@ Public Class Workspace
         Next
         Execute("c:\raldevia\Reports.mdb", File.ReadAllText(Path.Combine(Top, "stubs", "Reports.sql")))
         With Workspace.Settings
+            .UpgradeRequired = False
             .Job_ReceiptPrinter_Name = "PDF" : .Job_LabelPrinter_Name = "PDF" : .Job_LaserPrinter_Name = "PDF"
             .JobPrintNotice_ReceiptPrinter_Copies = 1 : .JobPrintNotice_LabelPrinter_Copies = 1
             .JobPackageLabel_LabelPrinter_Copies = 1 : .JobSignatureSheet_LaserPrinter_Copies = 1
