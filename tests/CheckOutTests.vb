@@ -19,6 +19,22 @@ Public Class CheckOutTests
         ui.FromLauncher(Function(launcher) launcher.cmdProcessingCenter)
     End Sub
 
+    ''' <summary>Checks a package in for mailbox 101 from the dashboard's Check In, with Process &amp; Save.</summary>
+    Private Shared Sub check_In(ByVal trackingNo As String)
+        Dim ui As New Ui
+        ui.Then_(Sub(center As PackageProcessingCenter)
+                     center.cmdPackageProcessing.PerformClick()
+                     center.Close()
+                 End Sub).Then_(Sub(screen As MailboxPackage)
+                                    screen.txtMailboxNo.Text = "101"
+                                    Leave(screen.txtMailboxNo)
+                                    Enter(screen.txtPackageTrackingNo, trackingNo)
+                                    screen.cmdProcess.PerformClick()
+                                    screen.Close()
+                                End Sub).Answer("Saved and Processed!")
+        ui.FromLauncher(Function(launcher) launcher.cmdProcessingCenter)
+    End Sub
+
     Private Shared Function stored(ByVal trackingNo As String) As String
         Return CStr(Workspace.Execute(db, "SELECT ifnull(PickedupBy, '') || '|' || (PickedupDate IS NOT NULL) || '|' || ifnull(Signature, '') || '|' || ifnull(CheckOutNotes, '') FROM Mailbox_Packages WHERE TrackingNo = @p0", trackingNo))
     End Function
@@ -103,11 +119,11 @@ Public Class CheckOutTests
     End Sub
 
     <Fact>
-    Public Sub PickedUp_AsksForAnAdultSignatureWhenTheFedExReplyRequiresIt_AndReportsTheDelivery()
+    Public Sub PickedUp_AsksForAnAdultSignatureWhenFedExRequiresIt_AndReportsTheDelivery()
         Workspace.Execute(Workspace.CenterMainDb, "UPDATE Setup SET FedExWebEnabled = 1, FedExHALEnabled = 1")
-        Workspace.AddPackage(db, 0, "Nora Quinn", "FedEx", "123456789012", packageClass:="FedEx Hold At Location")
-        File.WriteAllText("c:\Network\PN101\data\TransferAcceptance_123456789012_Reply.xml",
-                          "<TransferAcceptanceReply><BarcodeHandlings>HOLD_AT_LOCATION</BarcodeHandlings><BarcodeHandlings>ADULT_SIGNATURE_REQUIRED</BarcodeHandlings></TransferAcceptanceReply>")
+        File.WriteAllText("c:\Network\PN101\data\FedExShipments.txt", "123456789012 HOLD_AT_LOCATION ADULT_SIGNATURE_REQUIRED")
+        check_In("123456789012")
+        Assert.Equal("FedEx Hold At Location", Workspace.Execute(db, "SELECT PackageClass FROM Mailbox_Packages"))
         check_Out(New Ui, Sub(screen)
                               Enter(screen.txtPackageTrackingNo, "123456789012")
                               screen.cmdPickedup.PerformClick()
@@ -118,7 +134,19 @@ Public Class CheckOutTests
                                                  disclaimer.txtRemarks.Text = "Age 30"
                                                  disclaimer.cmdAdult.PerformClick()
                                              End Sub).Click("Save").Answer("Saved!"))
-        Assert.Matches("^Nora Quinn\|1\|.+\.tif\|Age 30$", stored("123456789012"))
+        Assert.Matches("^Maria Rossi\|1\|.+\.tif\|Age 30$", stored("123456789012"))
+        Assert.Contains("<Alert />", File.ReadAllText("c:\Network\PN101\data\PublishDeliveryEvent_123456789012_Reply.xml"))
+    End Sub
+
+    <Fact>
+    Public Sub PickedUp_APlainFedExHoldPackage_IsSavedAndReportsTheDelivery()
+        Workspace.Execute(Workspace.CenterMainDb, "UPDATE Setup SET FedExWebEnabled = 1, FedExHALEnabled = 1")
+        Workspace.AddPackage(db, 0, "Nora Quinn", "FedEx", "123456789012", packageClass:="FedEx Hold At Location")
+        check_Out(New Ui, Sub(screen)
+                              Enter(screen.txtPackageTrackingNo, "123456789012")
+                              screen.cmdPickedup.PerformClick()
+                          End Sub, Sub(dialogs) dialogs.Answer("Saved!"))
+        Assert.Matches("^Nora Quinn\|1\|", stored("123456789012"))
         Assert.Contains("<Alert />", File.ReadAllText("c:\Network\PN101\data\PublishDeliveryEvent_123456789012_Reply.xml"))
     End Sub
 
