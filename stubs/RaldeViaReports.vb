@@ -1,6 +1,7 @@
 ' Stand-in for the host's report library. The report designer's engine, a renderer, is not rebuilt:
 ' a plain layout lists the report's name and parameters, then its selection formula (ODBC reports)
-' or the rows of its tables, and shows it in a preview window or prints it.
+' or the rows of its tables, each wrapped within the margins, and shows it in a preview window or
+' prints it.
 Imports System.Drawing.Printing
 
 Namespace RaldeViaReports
@@ -26,11 +27,22 @@ Namespace RaldeViaReports
         End Sub
 
         Protected Overrides Sub OnPrintPage(ByVal e As PrintPageEventArgs)
+            ' The preview draws in hundredths of an inch, as the margins come. Paper is drawn in
+            ' points, the unit in which Mono's printer places text.
+            Dim scale As Single = 1
+            If Not PrintController.IsPreview Then
+                e.Graphics.PageUnit = GraphicsUnit.Point
+                scale = 0.72F
+            End If
+            Dim margins As New RectangleF(e.MarginBounds.X * scale, e.MarginBounds.Y * scale, e.MarginBounds.Width * scale, e.MarginBounds.Height * scale)
             Using font As New Font(FontFamily.GenericMonospace, 9)
-                Dim y As Single = e.MarginBounds.Top
-                While nextLine < Lines.Count AndAlso y + font.GetHeight(e.Graphics) <= e.MarginBounds.Bottom
-                    e.Graphics.DrawString(Lines(nextLine), font, Brushes.Black, e.MarginBounds.Left, y)
-                    y += font.GetHeight(e.Graphics)
+                Dim y As Single = margins.Top
+                While nextLine < Lines.Count
+                    ' Each line wraps within the margins; one that no longer fits starts the next page.
+                    Dim height As Single = Math.Max(font.GetHeight(e.Graphics), e.Graphics.MeasureString(Lines(nextLine), font, CInt(margins.Width)).Height)
+                    If y > margins.Top AndAlso y + height > margins.Bottom Then Exit While
+                    e.Graphics.DrawString(Lines(nextLine), font, Brushes.Black, New RectangleF(margins.Left, y, margins.Width, height))
+                    y += height
                     nextLine += 1
                 End While
             End Using

@@ -101,16 +101,18 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub CancelRunsNoReport_PrintPrintsIt_AndCompensationsIsNotReady()
+    Public Sub CancelRunsNoReport_PrintPrintsItWrapped_AndCompensationsIsNotReady()
         Dim printouts As New Printouts
         Dim ui As Ui = run_Reports(Sub(screen)
                                        Link(screen.lklAllPackagesButSigned)
-                                       Link(screen.lklPOD_byDateRange)
+                                       screen.cmdCarrierName.Text = "UPS"
+                                       Link(screen.lklPOD_byCarrier)
                                        Link(screen.lklPackageCompensations)
                                    End Sub)
         ui.Click("Cancel").Click("Print").Answer("Warning").FromLauncher(Function(launcher) launcher.cmdProcessingCenter)
 
-        Assert.Matches("ProofOfPickup_SignatureSheet.rpt[\s\S]*Selection: {Mailbox_Packages.PickedupBy} <> ''", Assert.Single(printouts.Texts(1)))
+        ' The selection runs past the right margin, so it is wrapped on paper.
+        Assert.Matches("ProofOfPickup_SignatureSheet.rpt[\s\S]*Selection: {Mailbox_Packages.PickedupBy} <> ''[\s\S]*{Mailbox_Packages.CarrierName}\s+=\s+'UPS'", Assert.Single(printouts.Texts(1)))
         Assert.StartsWith("Warning: Doesn't work yet!", ui.Dialogs.Last())
     End Sub
 
