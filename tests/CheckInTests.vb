@@ -163,10 +163,7 @@ Public Class CheckInTests
         Using server As New MailServer
             Workspace.SetEmailServer("c:\Network\PN101\data", server.Port)
             Dim ui As New Ui
-            ui.Then_(Sub(center As PackageProcessingCenter)
-                         center.cmdPackageProcessing.PerformClick()
-                         center.Close()
-                     End Sub).Then_(
+            ui.FromDashboard(Function(center) center.cmdPackageProcessing,
                      Sub(screen As MailboxPackage)
                          screen.chkSendEmails.Checked = True
                          screen.chkSendSMS.Checked = True
@@ -177,7 +174,6 @@ Public Class CheckInTests
                          scan(screen, "9400100000000000000000")
                          screen.cmdProcess.PerformClick()
                          status = String.Join("|", screen.lblEmailSendStatus.Text, screen.lblSMSSendStatus.Text, screen.lvPackages.Items.Count)
-                         screen.Close()
                      End Sub).Answer("Saved and Processed!")
             ui.FromLauncher(Function(launcher) launcher.cmdProcessingCenter)
 

@@ -5,14 +5,7 @@ Public Class CheckOutTests
 
     ''' <summary>Opens Check Out from the dashboard and hands it to the step.</summary>
     Private Shared Sub check_Out(ByVal ui As Ui, ByVal steps As Action(Of CustomerPickup), ParamArray dialogs() As Action(Of Ui))
-        Dim queued As New Ui
-        ui.Then_(Sub(center As PackageProcessingCenter)
-                     center.cmdCustomerPickup.PerformClick()
-                     center.Close()
-                 End Sub).Then_(Sub(screen As CustomerPickup)
-                                    steps(screen)
-                                    screen.Close()
-                                End Sub)
+        ui.FromDashboard(Function(center) center.cmdCustomerPickup, steps)
         For Each dialog As Action(Of Ui) In dialogs
             dialog(ui)
         Next
@@ -22,16 +15,13 @@ Public Class CheckOutTests
     ''' <summary>Checks a package in for mailbox 101 from the dashboard's Check In, with Process &amp; Save.</summary>
     Private Shared Sub check_In(ByVal trackingNo As String)
         Dim ui As New Ui
-        ui.Then_(Sub(center As PackageProcessingCenter)
-                     center.cmdPackageProcessing.PerformClick()
-                     center.Close()
-                 End Sub).Then_(Sub(screen As MailboxPackage)
-                                    screen.txtMailboxNo.Text = "101"
-                                    Leave(screen.txtMailboxNo)
-                                    Enter(screen.txtPackageTrackingNo, trackingNo)
-                                    screen.cmdProcess.PerformClick()
-                                    screen.Close()
-                                End Sub).Answer("Saved and Processed!")
+        ui.FromDashboard(Function(center) center.cmdPackageProcessing,
+                         Sub(screen As MailboxPackage)
+                             screen.txtMailboxNo.Text = "101"
+                             Leave(screen.txtMailboxNo)
+                             Enter(screen.txtPackageTrackingNo, trackingNo)
+                             screen.cmdProcess.PerformClick()
+                         End Sub).Answer("Saved and Processed!")
         ui.FromLauncher(Function(launcher) launcher.cmdProcessingCenter)
     End Sub
 

@@ -38,6 +38,17 @@ Public Class Ui
                      End Sub)
     End Function
 
+    ''' <summary>Queues the dashboard's click on a button, then the steps for the screen it opens, which closes after them.</summary>
+    Public Function FromDashboard(Of TScreen As Form)(ByVal button As Func(Of PackageProcessingCenter, Button), ByVal steps As Action(Of TScreen)) As Ui
+        Return Then_(Sub(center As PackageProcessingCenter)
+                         button(center).PerformClick()
+                         center.Close()
+                     End Sub).Then_(Sub(screen As TScreen)
+                                        steps(screen)
+                                        screen.Close()
+                                    End Sub)
+    End Function
+
     ''' <summary>Runs the scenario: the launcher opens, and its button is clicked.</summary>
     Public Sub FromLauncher(ByVal button As Func(Of TestForm, Button))
         Run(Sub()

@@ -14,13 +14,7 @@ Public Class InventoryTests
     End Sub
 
     Private Shared Sub inventory(ByVal ui As Ui, ByVal steps As Action(Of PackageInventory))
-        ui.Then_(Sub(center As PackageProcessingCenter)
-                     center.cmdInventory.PerformClick()
-                     center.Close()
-                 End Sub).Then_(Sub(screen As PackageInventory)
-                                    steps(screen)
-                                    screen.Close()
-                                End Sub)
+        ui.FromDashboard(Function(center) center.cmdInventory, steps)
     End Sub
 
     Private Shared Function tracking(ByVal screen As PackageInventory) As String

@@ -6,15 +6,12 @@ Public Class ReportsTests
     ''' <summary>Opens the reports from the dashboard, runs the clicks, and previews a report for each list given.</summary>
     Private Shared Function run_Reports(ByVal clicks As Action(Of PackageReports), ByVal ParamArray reports() As List(Of String)) As Ui
         Dim ui As New Ui
-        ui.Then_(Sub(center As PackageProcessingCenter)
-                     center.cmdPackageReports.PerformClick()
-                     center.Close()
-                 End Sub).Then_(Sub(screen As PackageReports)
-                                    screen.dtpFrom.Value = #3/3/2015#
-                                    screen.dtpTo.Value = #3/5/2015#
-                                    clicks(screen)
-                                    screen.Close()
-                                End Sub)
+        ui.FromDashboard(Function(center) center.cmdPackageReports,
+                         Sub(screen As PackageReports)
+                             screen.dtpFrom.Value = #3/3/2015#
+                             screen.dtpTo.Value = #3/5/2015#
+                             clicks(screen)
+                         End Sub)
         For Each lines As List(Of String) In reports
             ui.Report(lines)
         Next
