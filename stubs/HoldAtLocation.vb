@@ -18,7 +18,7 @@ Namespace HoldAtLocation
 
         ''' <summary>Reports the packages as delivered against the signature image.</summary>
         Public Shared Function Process_PublishDeliveryEvent_Request(ByVal signatureFile As String, ByVal shipment As baseWebResponse_Shipment) As Boolean
-            Return exchange("PublishDeliveryEvent", shipment, If(signatureFile, String.Empty))
+            Return exchange("PublishDeliveryEvent", shipment, signatureFile)
         End Function
 
         ''' <summary>
