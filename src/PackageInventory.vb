@@ -272,7 +272,7 @@ Public Class PackageInventory
 
             Dim listItem As ListViewItem
 
-            If Keys.Enter = e.KeyCode Then
+            If Keys.Enter = e.KeyCode AndAlso 0 <> txtPackageTrackingNo.Text.Length Then
                 ' With nothing loaded, the scanned label chooses the package class. Checking that
                 ' option raises its CheckedChanged handler, which loads the list that the search
                 ' below then uses.
@@ -356,6 +356,7 @@ Public Class PackageInventory
                     If load_Packages_byMbox(txtMailboxNo.Text) Then
                         init_ShowOptions()
                     End If
+                    txtPackageTrackingNo.Select()
 
                 Case "UPS Access Point"
                     optUPSAP.Checked = True

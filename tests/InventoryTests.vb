@@ -45,19 +45,26 @@ Public Class InventoryTests
     <Fact>
     Public Sub Scanning_PicksTheClass_ChecksTheRowGreen_AndReportsFedExRows()
         Workspace.Execute(Workspace.CenterMainDb, "UPDATE Setup SET FedExWebEnabled = 1, FedExHALEnabled = 1")
+        Workspace.AddPackage(db, 102, "Tom Zhang", "UPS", "1Z999AA10123456799")
+        Const reply As String = "c:\Network\PN101\data\TransferAcceptance_123456789012_Reply.xml"
         Dim seen As New List(Of String)
         Dim ui As New Ui
         inventory(ui, Sub(screen)
+                          screen.optFedExHAL.Checked = True
+                          Enter(screen.txtPackageTrackingNo, String.Empty)
+                          seen.Add(String.Join("|", screen.lvPackages.Items(0).Checked, File.Exists(reply)))
+                          screen.cmdClearForm.PerformClick()
                           Enter(screen.txtPackageTrackingNo, "123456789012")
                           seen.Add(String.Join("|", screen.optFedExHAL.Checked, tracking(screen), screen.lvPackages.Items(0).Checked, screen.lvPackages.Items(0).ForeColor.Name, screen.lblUploadStatus.Text, screen.txtPackageTrackingNo.Text))
                           screen.cmdClearForm.PerformClick()
                           Enter(screen.txtPackageTrackingNo, "420123459400100000000000000000")
+                          Enter(screen.ActiveControl, "1Z999AA10123456799")
                           seen.Add(String.Join("|", screen.optMbox.Checked, screen.txtMailboxNo.Text, tracking(screen), screen.lvPackages.CheckedItems.Count))
                       End Sub)
         ui.FromLauncher(Function(launcher) launcher.cmdProcessingCenter)
 
-        Assert.Equal({"True|123456789012|True|Green|FedEx Upload - Successful !!!|", "True|102|9400100000000000000000|1"}, seen)
-        Assert.True(File.Exists("c:\Network\PN101\data\TransferAcceptance_123456789012_Reply.xml"))
+        Assert.Equal({"False|False", "True|123456789012|True|Green|FedEx Upload - Successful !!!|", "True|102|1Z999AA10123456799;9400100000000000000000|2"}, seen)
+        Assert.True(File.Exists(reply))
     End Sub
 
     <Fact>
