@@ -76,6 +76,7 @@ Public Class EmailBoxHolder
                 oItem.SMS = _Convert.Null2DefaultValue(odr("CellPhone"), "") & _Convert.Null2DefaultValue(odr("CellDomain"), "")
                 txtMailboxName.Items.Add(oItem)
             Loop
+            odr.Close()
 
             txtMailboxName.Select()
         End If
@@ -130,6 +131,7 @@ Public Class EmailBoxHolder
                             oItem.SMS = _Convert.Null2DefaultValue(odr("CellPhone"), "") & _Convert.Null2DefaultValue(odr("CellDomain"), "")
                             txtMailboxName.Items.Add(oItem)
                         Loop
+                        odr.Close()
 
                         Name = RaldeViaDb.Mailbox_GetName(Val(txtMailboxNo.Text))
 
@@ -149,7 +151,7 @@ Public Class EmailBoxHolder
                         End If
 
                         ' If no item matched the stored name, the first item is selected.
-                        If (String.IsNullOrEmpty(txtMailboxName.Text)) Then
+                        If (String.IsNullOrEmpty(txtMailboxName.Text) AndAlso 0 < txtMailboxName.Items.Count) Then
                             txtMailboxName.SelectedIndex = 0
                         End If
 

@@ -37,6 +37,9 @@ Public Class EmailTests
                      Leave(screen.txtMailboxNo)
                      screen.cmdSendEmail.PerformClick()
                      seen.Add(String.Join("|", screen.txtMailboxName.Text, screen.lblSMSSendStatus.Text, screen.lblSMSSendStatus.ForeColor.Name, screen.lblEmailSendStatus.Text))
+                     screen.txtMailboxNo.Text = "103"
+                     Leave(screen.txtMailboxNo)
+                     seen.Add(Workspace.OpenFiles(Workspace.MainDb).ToString())
                      screen.cmdNextMailbox.PerformClick()
                      seen.Add(String.Join("|", screen.txtMailboxNo.Text, screen.txtMailboxName.Items.Count, screen.txtExpDate.Text, screen.lblSMSSendStatus.Text))
                      screen.cmdEmailSetup.PerformClick()
@@ -44,7 +47,7 @@ Public Class EmailTests
                  End Sub).Answer("Select Name!").Click("OK", Sub(setup) setup.Controls.OfType(Of TextBox)().ElementAt(1).Text = "2525")
         ui.FromLauncher(Function(launcher) launcher.cmdOpenEmailBoxHolder)
 
-        Assert.Equal({"Tom Zhang|Failed ...|Red|", "|0||"}, seen)
+        Assert.Equal({"Tom Zhang|Failed ...|Red|", "0", "|0||"}, seen)
         Assert.Equal({"127.0.0.1", "2525"}, File.ReadAllLines("c:\raldevia\EmailSetup.txt").Take(2))
         Assert.Equal({False, True}, {Workspace.Settings.Email_Checked_MbHolder, Workspace.Settings.SMS_Checked_MbHolder})
     End Sub

@@ -227,6 +227,13 @@ Public Class Workspace
                 mailbox, name, carrier, trackingNo, packageClass, barcodeScan, String.Format("-{0} days", daysOld))
     End Sub
 
+    ''' <summary>How many files this process holds open under the database's name.</summary>
+    Public Shared Function OpenFiles(ByVal db As String) As Integer
+        Using process As Process = Process.Start(New ProcessStartInfo("ls", "-l /proc/" & Process.GetCurrentProcess().Id & "/fd") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return process.StandardOutput.ReadToEnd().Split(ChrW(10)).Count(Function(line) line.EndsWith("/" & db))
+        End Using
+    End Function
+
     ''' <summary>Points the email setup beside a packages database at a server on this machine.</summary>
     Public Shared Sub SetEmailServer(ByVal dbFolder As String, ByVal port As Integer)
         File.WriteAllLines(dbFolder & "\EmailSetup.txt", {"127.0.0.1", port.ToString(), String.Empty})
