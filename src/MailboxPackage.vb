@@ -271,6 +271,7 @@ Partial Public Class MailboxPackage
                                                             _Convert.Null2DefaultValue(reader("CellDomain"), ""))
                 Me.txtMailboxName.Items.Add(mboxName)
             End While
+            reader.Close()
             Me.txtMailboxName.Select()
         End If
         reader = Nothing
@@ -320,6 +321,7 @@ Partial Public Class MailboxPackage
                                                                     _Convert.Null2DefaultValue(reader("CellDomain"), ""))
                         Me.txtMailboxName.Items.Add(mboxName)
                     End While
+                    reader.Close()
 
                     Dim getMboxName As String = DbCode.RaldeViaDb.Mailbox_GetName(CType(Val(Me.txtMailboxNo.Text), Long))
                     If (0 <> getMboxName.Length) Then
@@ -332,7 +334,7 @@ Partial Public Class MailboxPackage
                         Next
                     End If
 
-                    If (String.IsNullOrEmpty(Me.txtMailboxName.Text)) Then
+                    If (String.IsNullOrEmpty(Me.txtMailboxName.Text) AndAlso 0 < Me.txtMailboxName.Items.Count) Then
                         ' If no name matched, the first name for the box is used.
                         Me.txtMailboxName.SelectedIndex = 0
                     End If
@@ -1128,7 +1130,6 @@ Partial Public Class MailboxPackage
                 ' tracking box.
                 If (Not package Is Nothing AndAlso Not String.IsNullOrEmpty(package.BarCodeScan)) Then
                     Me.txtPackageTrackingNo.Text = package.BarCodeScan
-                    Me.txtMailboxName.Text = package.MailboxName
                 Else
                     Me.txtPackageTrackingNo.Text = item.SubItems(2).Text
                 End If
@@ -1136,6 +1137,7 @@ Partial Public Class MailboxPackage
                 Me.txtLocation.Text = item.SubItems(4).Text
 
                 Call select_Mailbox()
+                If (Not package Is Nothing) Then Me.txtMailboxName.Text = package.MailboxName
                 ' The row is removed so that re-adding the edited package does not trip the
                 ' duplicate check.
                 Me.lvPackages.Items(item.Index).Remove()
