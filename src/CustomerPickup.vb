@@ -119,6 +119,7 @@ Public Class CustomerPickup
                     ' is added. The list is not cleared first, so repeated walk-in scans
                     ' accumulate.
                     If 0 <> txtMailboxName.Text.Length Then
+                        RaldeVia_MailboxPackagesDb.Close_dreader(dreader)
                         If RaldeVia_MailboxPackagesDb.Read_Packages(Val(txtMailboxNo.Text), txtMailboxName.Text, dreader) Then
                             While dreader.Read
                                 add_ListItem(dreader)
@@ -265,6 +266,7 @@ Public Class CustomerPickup
                         While dreader.Read
                             txtPickedupBy.Items.Add(Null2DefaultValue(dreader.Item(0), ""))
                         End While
+                        dreader.Close()
                     End If
                     dreader = Nothing
 
@@ -282,7 +284,7 @@ Public Class CustomerPickup
                 txtExpDate.ForeColor = Drawing.Color.Red
             End If
         End If
-        Return True
+        Return ret
     End Function
     Private Function remove_ListItem(ByVal packageID As Long) As Boolean
         Dim ret As Boolean = False
