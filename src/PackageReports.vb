@@ -52,6 +52,7 @@ Public Class PackageReports
                 cmbCustomerName.Items.Add(CommonCode._Convert.Null2DefaultValue(objReader.Item("MailboxName"), ""))
             End While
         End If
+        DbCode.RaldeVia_MailboxPackagesDb.Close_dreader(objReader)
     End Sub
 
     ''' <summary>
@@ -65,6 +66,7 @@ Public Class PackageReports
                 cmbPOD_byCustomer.Items.Add(CommonCode._Convert.Null2DefaultValue(objReader.Item("PickedupBy"), ""))
             End While
         End If
+        DbCode.RaldeVia_MailboxPackagesDb.Close_dreader(objReader)
     End Sub
 
 #End Region
@@ -620,12 +622,12 @@ Public Class PackageReports
                 If 0 = obj.ReportFormula.Length Then
                     If 0 <> txtMailboxNo.Text.Length Then
                         ' The mailbox number goes into the formula as a number, without quotes.
-                        obj.ReportFormula = "{Mailbox_Packages.MailboxNo} = " & txtMailboxNo.Text
+                        obj.ReportFormula = "{Mailbox_Packages.MailboxNo} = " & Val(txtMailboxNo.Text)
                         mbox_txt = String.Format("for mailbox #{0}", txtMailboxNo.Text)
                     End If
                 Else
                     If 0 <> txtMailboxNo.Text.Length Then
-                        obj.ReportFormula = String.Format("{{Mailbox_Packages.MailboxNo}} = {0} and {1}", txtMailboxNo.Text, obj.ReportFormula)
+                        obj.ReportFormula = String.Format("{{Mailbox_Packages.MailboxNo}} = {0} and {1}", Val(txtMailboxNo.Text), obj.ReportFormula)
                         mbox_txt = String.Format("for mailbox #{0}", txtMailboxNo.Text)
                     End If
                 End If
