@@ -148,16 +148,16 @@ Partial Public Class MailboxPackage
     ''' Compares against the tracking column (SubItems(2)), whose position add_ListItem fixes.
     ''' </summary>
     Private Function isExist_ListItem(ByVal trackingno As String) As Boolean
-        Dim vModyficationResult As Boolean = False
+        Dim isExist As Boolean = False
 
         For Each item As ListViewItem In Me.lvPackages.Items
             If trackingno = item.SubItems(2).Text Then
                 Exclamational("This Tracking# is already in the list! If you need to edit this entry then double-click on the list entry.", "Already Scanned!")
-                vModyficationResult = True
+                isExist = True
                 Exit For
             End If
         Next
-        Return vModyficationResult
+        Return isExist
     End Function
     ''' <summary>
     ''' Returns True whenever the number is already stored, even after the user deletes the stored
@@ -182,21 +182,18 @@ Partial Public Class MailboxPackage
     ''' MailboxPackageObject that save_Package and the double-click handler cast back.
     ''' </summary>
     Private Function add_ListItem(ByVal package As MailboxPackageObject) As Boolean
-        Dim vModyficationResult As Boolean = False
-        Dim lItem As New ListViewItem
-
-        lItem = Me.lvPackages.Items.Add(package.MailboxNo)
+        Dim lItem As ListViewItem = Me.lvPackages.Items.Add(package.MailboxNo)
         lItem.SubItems.Add(package.CarrierName)
         lItem.SubItems.Add(package.TrackingNo)
         lItem.SubItems.Add(package.Notes)
         lItem.SubItems.Add(package.Location)
 
-        Dim litem1 As New CommonCode._ListItemWithObject
-        litem1.ItemID = 0
-        litem1.ItemIndex = package.MailboxNo
-        litem1.ItemText = package.MailboxName
-        litem1.ItemObject = package
-        lItem.Tag = litem1
+        Dim lItemTag As New CommonCode._ListItemWithObject
+        lItemTag.ItemID = 0
+        lItemTag.ItemIndex = package.MailboxNo
+        lItemTag.ItemText = package.MailboxName
+        lItemTag.ItemObject = package
+        lItem.Tag = lItemTag
 
         Return True
     End Function
@@ -676,12 +673,12 @@ Partial Public Class MailboxPackage
 
             Dim litemwo As _ListItemWithObject = CType(lvItem.Tag, _ListItemWithObject)
             If (Not litemwo Is Nothing AndAlso Not litemwo.ItemObject Is Nothing) Then
-                Dim package2 As _MboxName = CType(litemwo.ItemObject, _MboxName)
-                package.CustomerName = package2.Name
+                Dim mboxName As _MboxName = CType(litemwo.ItemObject, _MboxName)
+                package.CustomerName = mboxName.Name
                 If (isSMS) Then
-                    package.EmailTo = _Controls.Replace(package2.SMS, "-", "")
+                    package.EmailTo = _Controls.Replace(mboxName.SMS, "-", "")
                 Else
-                    package.EmailTo = package2.Email
+                    package.EmailTo = mboxName.Email
                 End If
             End If
 
@@ -727,14 +724,14 @@ Partial Public Class MailboxPackage
                         emailPackage.CustomerName = package.MailboxName
                         emailPackage.HTMLBody = String.Empty
 
-                        Dim package2 As New EmailNotification._EmailMboxPackageItem
-                        package2.Carrier = package.CarrierName
-                        package2.TrackingNo = package.TrackingNo
-                        package2.Notes = package.Notes
-                        package2.Location = package.Location
+                        Dim packageItem As New EmailNotification._EmailMboxPackageItem
+                        packageItem.Carrier = package.CarrierName
+                        packageItem.TrackingNo = package.TrackingNo
+                        packageItem.Notes = package.Notes
+                        packageItem.Location = package.Location
 
                         emailPackage.PackageItems = New List(Of EmailNotification._EmailMboxPackageItem)
-                        emailPackage.PackageItems.Add(package2)
+                        emailPackage.PackageItems.Add(packageItem)
                         EmailPackages.Add(emailPackage)
                     End If
                 End If
@@ -755,15 +752,15 @@ Partial Public Class MailboxPackage
 
         If (Not litemwo Is Nothing AndAlso Not litemwo.ItemObject Is Nothing) Then
 
-            Dim package2 As MailboxPackageObject = CType(litemwo.ItemObject, MailboxPackageObject)
+            Dim package As MailboxPackageObject = CType(litemwo.ItemObject, MailboxPackageObject)
             Dim emailto As String = String.Empty
             If (isSMS) Then
-                emailto = _Controls.Replace(package2.SMS, "-", "")
+                emailto = _Controls.Replace(package.SMS, "-", "")
             Else
-                emailto = package2.Email
+                emailto = package.Email
             End If
             Return (isExist_EmailTo_inCollection(EmailPackages, emailto, index) AndAlso
-                        isExist_TrackingNo_inCollection(EmailPackages, package2.TrackingNo))
+                        isExist_TrackingNo_inCollection(EmailPackages, package.TrackingNo))
         End If
 
         Return isExist
