@@ -645,17 +645,17 @@ Public Class CustomerPickup
                         ' The adult-signature rule comes from the saved TransferAcceptance reply
                         ' for this tracking number. If that file is missing, the package is
                         ' treated as not needing one.
-                        Dim packagebarcode As String = String.Format("{0}\TransferAcceptance_{1}_Reply.xml", FedEx_Data2XML.Path_SaveDocXML, lvItem.SubItems(1).Text)
-                        If _Files.IsFileExist(packagebarcode, False) Then
+                        Dim replyFile As String = String.Format("{0}\TransferAcceptance_{1}_Reply.xml", FedEx_Data2XML.Path_SaveDocXML, lvItem.SubItems(1).Text)
+                        If _Files.IsFileExist(replyFile, False) Then
                             Dim xmldoc As New XmlDocument
                             Dim node As String = String.Empty
                             ' With no resolver, the load does not fetch external DTDs or entities
                             ' named in the file.
                             xmldoc.XmlResolver = Nothing
-                            xmldoc.Load(packagebarcode)
-                            Dim nodereader1 As New XmlNodeReader(xmldoc)
-                            If _XML.NodeReader_GetValueByNodeName(nodereader1, "BarcodeHandlings", node) Then
-                                If _XML.NodeReader_GetValueByNodeName(nodereader1, "BarcodeHandlings", node) Then
+                            xmldoc.Load(replyFile)
+                            Dim nodeReader As New XmlNodeReader(xmldoc)
+                            If _XML.NodeReader_GetValueByNodeName(nodeReader, "BarcodeHandlings", node) Then
+                                If _XML.NodeReader_GetValueByNodeName(nodeReader, "BarcodeHandlings", node) Then
                                     If "ADULT_SIGNATURE_REQUIRED" = node Then
                                         ret = True
                                         ' One matching package is enough to require an adult
