@@ -51,7 +51,7 @@ Partial Class PackageReports
         Me.lklPOD_byDateRange = New System.Windows.Forms.LinkLabel()
         Me.txtPackageTrackingNo = New System.Windows.Forms.TextBox()
         Me.cmdPOD_LoadNames = New System.Windows.Forms.Button()
-        Me.cmdCarrierName = New System.Windows.Forms.ComboBox()
+        Me.cmbCarrierName = New System.Windows.Forms.ComboBox()
         Me.PictureBox7 = New System.Windows.Forms.PictureBox()
         Me.lklPOD_byCarrier = New System.Windows.Forms.LinkLabel()
         Me.cmbPOD_byCustomer = New System.Windows.Forms.ComboBox()
@@ -384,7 +384,7 @@ Partial Class PackageReports
         Me.GroupBox2.Controls.Add(Me.lklPOD_byDateRange)
         Me.GroupBox2.Controls.Add(Me.txtPackageTrackingNo)
         Me.GroupBox2.Controls.Add(Me.cmdPOD_LoadNames)
-        Me.GroupBox2.Controls.Add(Me.cmdCarrierName)
+        Me.GroupBox2.Controls.Add(Me.cmbCarrierName)
         Me.GroupBox2.Controls.Add(Me.PictureBox7)
         Me.GroupBox2.Controls.Add(Me.lklPOD_byCarrier)
         Me.GroupBox2.Controls.Add(Me.cmbPOD_byCustomer)
@@ -447,19 +447,19 @@ Partial Class PackageReports
         Me.cmdPOD_LoadNames.Text = "load names"
         Me.cmdPOD_LoadNames.UseVisualStyleBackColor = True
         '
-        'cmdCarrierName
+        'cmbCarrierName
         '
-        Me.cmdCarrierName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
-        Me.cmdCarrierName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
-        Me.cmdCarrierName.Font = New System.Drawing.Font("Arial Narrow", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdCarrierName.ForeColor = System.Drawing.Color.Navy
-        Me.cmdCarrierName.FormattingEnabled = True
-        Me.cmdCarrierName.Items.AddRange(New Object() {"FedEx", "UPS", "USPS", "DHL", "Other"})
-        Me.cmdCarrierName.Location = New System.Drawing.Point(75, 122)
-        Me.cmdCarrierName.Name = "cmdCarrierName"
-        Me.cmdCarrierName.Size = New System.Drawing.Size(204, 31)
-        Me.cmdCarrierName.TabIndex = 67
-        Me.cmdCarrierName.Text = "Select Carrier Name"
+        Me.cmbCarrierName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cmbCarrierName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cmbCarrierName.Font = New System.Drawing.Font("Arial Narrow", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmbCarrierName.ForeColor = System.Drawing.Color.Navy
+        Me.cmbCarrierName.FormattingEnabled = True
+        Me.cmbCarrierName.Items.AddRange(New Object() {"FedEx", "UPS", "USPS", "DHL", "Other"})
+        Me.cmbCarrierName.Location = New System.Drawing.Point(75, 122)
+        Me.cmbCarrierName.Name = "cmbCarrierName"
+        Me.cmbCarrierName.Size = New System.Drawing.Size(204, 31)
+        Me.cmbCarrierName.TabIndex = 67
+        Me.cmbCarrierName.Text = "Select Carrier Name"
         '
         'PictureBox7
         '
@@ -618,7 +618,7 @@ Partial Class PackageReports
     Friend WithEvents lklPOD_byDateRange As System.Windows.Forms.LinkLabel
     Friend WithEvents txtPackageTrackingNo As System.Windows.Forms.TextBox
     Friend WithEvents cmdPOD_LoadNames As System.Windows.Forms.Button
-    Friend WithEvents cmdCarrierName As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCarrierName As System.Windows.Forms.ComboBox
     Friend WithEvents PictureBox7 As System.Windows.Forms.PictureBox
     Friend WithEvents lklPOD_byCarrier As System.Windows.Forms.LinkLabel
     Friend WithEvents cmbPOD_byCustomer As System.Windows.Forms.ComboBox

@@ -728,9 +728,9 @@ Public Class PackageReports
                 If 0 = obj.ReportFormula.Length Then
                     ' The carrier combo text is always applied as a filter. The carrier filter
                     ' comes after the date test, and the order does not change the result.
-                    obj.ReportFormula = "{Mailbox_Packages.PickedupBy} <> '' and {Mailbox_Packages.CarrierName} = '" & cmdCarrierName.Text.Replace("'", "''") & "'"
+                    obj.ReportFormula = "{Mailbox_Packages.PickedupBy} <> '' and {Mailbox_Packages.CarrierName} = '" & cmbCarrierName.Text.Replace("'", "''") & "'"
                 Else
-                    obj.ReportFormula = String.Format("{{Mailbox_Packages.PickedupBy}} <> '' and {0} and {{Mailbox_Packages.CarrierName}} = '{1}'", obj.ReportFormula, cmdCarrierName.Text.Replace("'", "''"))
+                    obj.ReportFormula = String.Format("{{Mailbox_Packages.PickedupBy}} <> '' and {0} and {{Mailbox_Packages.CarrierName}} = '{1}'", obj.ReportFormula, cmbCarrierName.Text.Replace("'", "''"))
                 End If
                 RaldeViaReports._LocalReport.Execute_ODBC(obj)
             End If

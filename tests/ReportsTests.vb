@@ -76,7 +76,7 @@ Public Class ReportsTests
         Dim box As String = Nothing
         run_Reports(Sub(screen)
                         Link(screen.lklPOD_byDateRange)
-                        screen.cmdCarrierName.Text = "UPS"
+                        screen.cmbCarrierName.Text = "UPS"
                         screen.dtpFrom.Checked = True
                         screen.dtpTo.Checked = True
                         Link(screen.lklPOD_byCarrier)
@@ -102,7 +102,7 @@ Public Class ReportsTests
         Dim printouts As New Printouts
         Dim ui As Ui = run_Reports(Sub(screen)
                                        Link(screen.lklAllPackagesButSigned)
-                                       screen.cmdCarrierName.Text = "UPS"
+                                       screen.cmbCarrierName.Text = "UPS"
                                        Link(screen.lklPOD_byCarrier)
                                        Link(screen.lklPackageCompensations)
                                    End Sub)
