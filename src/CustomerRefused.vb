@@ -9,7 +9,7 @@ Public Class CustomerRefused
         If optDamaged.Checked Then txtReasonDesc.Text = optDamaged.Text
     End Sub
 
-    Private Sub optDamaged_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+    Private Sub optReason_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
         optNotOrdered.CheckedChanged, optLateDelivery.CheckedChanged, optOrderCanceled.CheckedChanged, optOrderDuplicated.CheckedChanged, optOrderIncorrect.CheckedChanged, _
         optDamaged.CheckedChanged, optShipperRequested.CheckedChanged, optUnwanted.CheckedChanged, optWrongItem.CheckedChanged, optOther.CheckedChanged
 

@@ -215,7 +215,7 @@ Public Class PackageInventory
             ErrorMessage(ex, "Failed to filter Packages...")
         End Try
     End Sub
-    Private Sub optMissing_CheckedChanged(sender As Object, e As EventArgs) Handles optShowMissing.CheckedChanged
+    Private Sub optShowMissing_CheckedChanged(sender As Object, e As EventArgs) Handles optShowMissing.CheckedChanged
 
         Try
 
