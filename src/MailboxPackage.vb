@@ -277,7 +277,7 @@ Partial Public Class MailboxPackage
         ' Returns early when the number is not above zero (Val("") and Val("abc") are 0), or when
         ' it equals the Tag. The Tag holds the last number looked up, so repeated focus changes do
         ' not query again.
-        If (Not CBool(0d < Val(Me.txtMailboxNo.Text)) OrElse Not (Not (Me.txtMailboxNo.Tag = Me.txtMailboxNo.Text))) Then
+        If (Not (0d < Val(Me.txtMailboxNo.Text)) OrElse Me.txtMailboxNo.Tag = Me.txtMailboxNo.Text) Then
             If 0d = Val(Me.txtMailboxNo.Text) Then
                 Me.txtMailboxName.Items.Clear()
             ElseIf String.Empty = Me.txtMailboxNo.Text Then
@@ -481,7 +481,7 @@ Partial Public Class MailboxPackage
                 Dim nameList As New List(Of String)
                 nameList.AddRange(Me.txtMailboxName.Text.Split(" "))
 
-                If (Me.txtMailboxName.SelectionStart = Me.txtMailboxName.Text.Length And Not CBool(0 <> Me.txtMailboxName.SelectionLength)) Then
+                If (Me.txtMailboxName.SelectionStart = Me.txtMailboxName.Text.Length And 0 = Me.txtMailboxName.SelectionLength) Then
                     If (0 < nameList.Count) Then
                         Dim lastName As String = nameList(nameList.Count - 1)
                         If (1 = lastName.Length) Then
@@ -526,7 +526,7 @@ Partial Public Class MailboxPackage
         vResponse_Pkg.TrackingNo = trackingNo
         ' The package collection is 1-based, so the only package added here is read back as
         ' Packages(1).
-        vResponse_Shipment.Packages.Add(vResponse_Pkg, Nothing, Nothing, Nothing)
+        vResponse_Shipment.Packages.Add(vResponse_Pkg)
 
         If (Process_TransferAcceptanceEvent_Request(vResponse_Shipment)) Then
             vResponse_Pkg = vResponse_Shipment.Packages(1)
@@ -702,15 +702,13 @@ Partial Public Class MailboxPackage
                 ' packageIdx is set when the recipient already has an entry, so the package is
                 ' appended to that entry instead of starting a new one.
                 If (-1 < packageIdx) Then
-                    If (-1 < packageIdx) Then
-                        Dim emailPackage As EmailNotification._EmailMboxPackageItems = EmailPackages.Item(packageIdx)
-                        Dim package As New EmailNotification._EmailMboxPackageItem
-                        package.Carrier = lvItem.SubItems(1).Text
-                        package.TrackingNo = lvItem.SubItems(2).Text
-                        package.Notes = lvItem.SubItems(3).Text
-                        package.Location = lvItem.SubItems(4).Text
-                        emailPackage.PackageItems.Add(package)
-                    End If
+                    Dim emailPackage As EmailNotification._EmailMboxPackageItems = EmailPackages.Item(packageIdx)
+                    Dim package As New EmailNotification._EmailMboxPackageItem
+                    package.Carrier = lvItem.SubItems(1).Text
+                    package.TrackingNo = lvItem.SubItems(2).Text
+                    package.Notes = lvItem.SubItems(3).Text
+                    package.Location = lvItem.SubItems(4).Text
+                    emailPackage.PackageItems.Add(package)
                 Else
                     Dim emailPackage As New EmailNotification._EmailMboxPackageItems
                     Dim litemwo As _ListItemWithObject = CType(lvItem.Tag, _ListItemWithObject)
@@ -747,7 +745,6 @@ Partial Public Class MailboxPackage
     ''' whenever the recipient is found.
     ''' </summary>
     Private Function isExist_ListItem_inCollection(ByVal EmailPackages As List(Of EmailNotification._EmailMboxPackageItems), ByVal lvItem As ListViewItem, ByVal isSMS As Boolean, ByRef index As Integer) As Boolean
-        Dim isExist As Boolean = True
         Dim litemwo As _ListItemWithObject = CType(lvItem.Tag, _ListItemWithObject)
 
         If (Not litemwo Is Nothing AndAlso Not litemwo.ItemObject Is Nothing) Then
@@ -763,35 +760,31 @@ Partial Public Class MailboxPackage
                         isExist_TrackingNo_inCollection(EmailPackages, package.TrackingNo))
         End If
 
-        Return isExist
+        Return True
     End Function
     Private Function isExist_EmailTo_inCollection(ByVal EmailPackages As List(Of EmailNotification._EmailMboxPackageItems), ByVal emailTo As String, ByRef index As Integer) As Boolean
-        Dim isExist As Boolean = False
-
         ' Addresses are matched exactly and the first match wins. Rows with an empty address all
         ' fall into one entry.
         For i As Integer = 0 To (EmailPackages.Count - 1)
             Dim emailPackage As EmailNotification._EmailMboxPackageItems = EmailPackages.Item(i)
             If Not (emailPackage Is Nothing) AndAlso (emailPackage.EmailTo = emailTo) Then
                 index = i
-                Return Not isExist
+                Return True
             End If
         Next
 
-        Return isExist
+        Return False
     End Function
     Private Function isExist_TrackingNo_inCollection(ByVal EmailPackages As List(Of EmailNotification._EmailMboxPackageItems), ByVal trackingNo As String) As Boolean
-        Dim isExist As Boolean = False
-
         For Each emailPackage As EmailNotification._EmailMboxPackageItems In EmailPackages
             For Each package As EmailNotification._EmailMboxPackageItem In emailPackage.PackageItems
                 If Not (package Is Nothing) AndAlso (package.TrackingNo = trackingNo) Then
-                    Return Not isExist
+                    Return True
                 End If
             Next
         Next
 
-        Return isExist
+        Return False
     End Function
 
     ''' <summary>
