@@ -62,7 +62,6 @@ Public Class CustomerPickup
     End Sub
 
     Private Function load_Packages_OverDaysOld(ByVal overDaysOld As Integer) As Boolean
-        Dim ret As Boolean = False
         Dim dreader As Common.DbDataReader = Nothing
 
         If RaldeVia_MailboxPackagesDb.Read_Packages(dreader) Then
@@ -162,7 +161,6 @@ Public Class CustomerPickup
         Return ret
     End Function
     Private Function load_Packages(ByVal mailbox As String) As Boolean
-        Dim ret As Boolean = False
         Dim dreader As Common.DbDataReader
 
         dreader = Nothing
@@ -178,7 +176,6 @@ Public Class CustomerPickup
         Return True
     End Function
     Private Function load_Packages(ByVal mailbox As String, ByVal mailboxname As String) As Boolean
-        Dim ret As Boolean = False
         Dim dreader As Common.DbDataReader
 
         dreader = Nothing
@@ -194,10 +191,9 @@ Public Class CustomerPickup
     End Function
     Private Function add_ListItem(ByVal dreader As Common.DbDataReader) As Boolean
         Dim ret As Boolean = False
-        Dim lvItem As New ListViewItem
         ' The column order here must match the designer columns and the readers of SubItems(1) and
         ' (2). The first column's text is also compared with "FedEx" when saving.
-        lvItem = lvPackages.Items.Add(Null2DefaultValue(dreader.Item("CarrierName"), ""))
+        Dim lvItem As ListViewItem = lvPackages.Items.Add(Null2DefaultValue(dreader.Item("CarrierName"), ""))
 
         Dim scanTrackingNo As String = Null2DefaultValue(dreader.Item("TrackingNo"), "")
         lvItem.SubItems.Add(scanTrackingNo)

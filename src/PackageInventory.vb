@@ -430,14 +430,12 @@ Public Class PackageInventory
     Private colPackages As New List(Of ListViewItem)
     Private Function add_ListItem(dreader As Common.DbDataReader) As Boolean
 
-        add_ListItem = False
         Dim dt As Date
 
-        Dim listitem As New ListViewItem
         ' The column order set here is relied on elsewhere. Index 1 is the tracking number for
         ' search and upload, and indexes 1 to 6 feed the report. A null ReceivedDate shows as
         ' today's date.
-        listitem = lvPackages.Items.Add(_Convert.Null2DefaultValue(dreader("CarrierName"), ""))
+        Dim listitem As ListViewItem = lvPackages.Items.Add(_Convert.Null2DefaultValue(dreader("CarrierName"), ""))
         listitem.SubItems.Add(_Convert.Null2DefaultValue(dreader("TrackingNo"), ""))
         dt = _Convert.Null2DefaultValue(dreader("ReceivedDate"), Date.Today)
         listitem.SubItems.Add(dt.ToString("d"))
@@ -485,7 +483,7 @@ Public Class PackageInventory
                 Case Else
                     reportobj.PrinterName = _ReportPreviewDialog.PrinterName
                     'preview report, if ignore or cancel, print it
-                    reportobj.IsPreviewReport = (1 = _ReportPreviewDialog.DialogResult)
+                    reportobj.IsPreviewReport = (DialogResult.OK = _ReportPreviewDialog.DialogResult)
 
                     reportobj.ReportParameters.Add(_MailboxPackage.StoreOwner.CompanyName)
                     reportobj.ReportParameters.Add(_MailboxPackage.StoreOwner.Addr1)

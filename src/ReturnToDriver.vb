@@ -25,7 +25,6 @@ Public Class ReturnToDriver
     ''' </summary>
     Private ReadOnly Property SelectedReturnReason() As String
         Get
-            Dim SelectedReason As String = String.Empty
             If optDropOff.Checked Then
                 Return optDropOff.Text
             ElseIf optRefusedDamaged.Checked Then
@@ -35,7 +34,7 @@ Public Class ReturnToDriver
             ElseIf optReturnToHUB.Checked Then
                 Return optReturnToHUB.Text
             End If
-            Return SelectedReason
+            Return String.Empty
         End Get
     End Property
 
