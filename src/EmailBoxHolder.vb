@@ -49,7 +49,7 @@ Public Class EmailBoxHolder
             _EmailSetup.StoreOwner = _MailboxPackage.StoreOwner
             ' gDBPath and StoreOwner are set only here, and every send and the setup form use
             ' them.
-            gDBPath = _Files.Get_DirName(Raldevia_MailboxPackagesDb.path2db)
+            gDBPath = _Files.Get_DirName(RaldeVia_MailboxPackagesDb.path2db)
             chkSendSMS.Checked = My.Settings.SMS_Checked_MbHolder
             chkSendEmail.Checked = My.Settings.Email_Checked_MbHolder
 

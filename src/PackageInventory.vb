@@ -336,7 +336,7 @@ Public Class PackageInventory
 
         Dim dreader As Common.DbDataReader = Nothing
         ' The value is tried first as a stored barcode scan and then as a tracking number.
-        If Raldevia_MailboxPackagesDb.Read_Package_ByBarcodeScan(trackingno, dreader) OrElse Raldevia_MailboxPackagesDb.Read_Package(trackingno, dreader) Then
+        If RaldeVia_MailboxPackagesDb.Read_Package_ByBarcodeScan(trackingno, dreader) OrElse RaldeVia_MailboxPackagesDb.Read_Package(trackingno, dreader) Then
             Dim packClass As String = _Convert.Null2DefaultValue(dreader("PackageClass"), "")
             Select Case packClass
                 Case "FedEx Hold At Location"
@@ -367,7 +367,7 @@ Public Class PackageInventory
             ' True only when the chosen class or box loaded at least one row.
             get_PackageClass_byTrackingNo = (0 < lvPackages.Items.Count)
         End If
-        Raldevia_MailboxPackagesDb.Close_dreader(dreader)
+        RaldeVia_MailboxPackagesDb.Close_dreader(dreader)
 
     End Function
 
@@ -396,7 +396,7 @@ Public Class PackageInventory
         clear_List()
 
         Dim pack_dreader As Common.DbDataReader = Nothing
-        If Raldevia_MailboxPackagesDb.Read_Packages(mbox, pack_dreader) Then
+        If RaldeVia_MailboxPackagesDb.Read_Packages(mbox, pack_dreader) Then
             While pack_dreader.Read
                 ' add_ListItem always returns True, so this returns True only when at least one
                 ' row was read.
@@ -406,7 +406,7 @@ Public Class PackageInventory
             ' "Inventory:" from clear_List.
             grbPackages.Text = "Inventory (" & lvPackages.Items.Count & "):"
         End If
-        Raldevia_MailboxPackagesDb.Close_dreader(pack_dreader)
+        RaldeVia_MailboxPackagesDb.Close_dreader(pack_dreader)
 
     End Function
 
@@ -417,13 +417,13 @@ Public Class PackageInventory
         clear_List()
 
         Dim pack_dreader As Common.DbDataReader = Nothing
-        If Raldevia_MailboxPackagesDb.Read_Packages_ByClass(packclass, pack_dreader) Then
+        If RaldeVia_MailboxPackagesDb.Read_Packages_ByClass(packclass, pack_dreader) Then
             While pack_dreader.Read
                 load_Packages_byClass = add_ListItem(pack_dreader)
             End While
             grbPackages.Text = "Inventory (" & lvPackages.Items.Count & "):"
         End If
-        Raldevia_MailboxPackagesDb.Close_dreader(pack_dreader)
+        RaldeVia_MailboxPackagesDb.Close_dreader(pack_dreader)
 
     End Function
 
@@ -500,7 +500,7 @@ Public Class PackageInventory
                     reportobj.ReportFormula = "isnull({Mailbox_Packages.PickedupBy})"
 
                     Dim dt As DataTable = New DataTable("Mailbox_Packages")
-                    If Raldevia_MailboxPackagesDb.Create_MailboxPackages_dtable(dt) Then
+                    If RaldeVia_MailboxPackagesDb.Create_MailboxPackages_dtable(dt) Then
                         Dim dr As DataRow
                         ' Rows come from the displayed items, so the current show filter decides
                         ' what is printed. The parameter added above labels which one.
