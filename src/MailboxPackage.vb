@@ -115,7 +115,8 @@ Partial Public Class MailboxPackage
     ''' <summary>
     ''' With auto detect off, isFound is always True and the carrier already picked by the user
     ''' stays. With auto detect on, an unrecognised number unchecks Other and sets isFound False, so
-    ''' add_Package does not add the package. trackingno is never changed here.
+    ''' add_Package does not add the package, and a recognised barcode scan is cut to its tracking
+    ''' number in trackingno, that is in the tracking box that add_Package passes.
     ''' </summary>
     Private Function guess_Carrier(ByRef trackingno As String, ByRef isFound As Boolean) As String
         Dim vCarrier As String = String.Empty

@@ -202,7 +202,7 @@ Public Class PackageReports
                     )
                 Else
                     ' Only three date parts come before the class here, so the class is {3}, not
-                    ' {6` as in the branches above. Keep the index in step with the argument list
+                    ' {6} as in the branches above. Keep the index in step with the argument list
                     ' when editing.
                     formula = String.Format("{{Mailbox_Packages.MailboxNo}} = 0 and {{Mailbox_Packages.PackageClass}} = '{3}' and {{Mailbox_Packages.ReceivedDate}} in DateTime (2014, 11, 01, 0, 0, 0) to DateTime ({0}, {1}, {2}, 23, 59, 59)" _
                         , dtpTo.Value.Year _

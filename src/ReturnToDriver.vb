@@ -12,7 +12,7 @@ Public Class ReturnToDriver
             ' lvItem is optional; without it the default caption stays. SubItems(1) must exist, or
             ' the error is reported.
             If lvItem IsNot Nothing Then
-                grbReason.Text = "Select a reason for return of " & lvItem.SubItems(1).Text 'PackageID
+                grbReason.Text = "Select a reason for return of " & lvItem.SubItems(1).Text 'TrackingNo
             End If
 
         Catch ex As Exception
