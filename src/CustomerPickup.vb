@@ -239,14 +239,13 @@ Public Class CustomerPickup
     Private Function load_Mailbox() As Boolean
         Dim ret As Boolean = False
         Dim expDate As Date
-        Dim isExp As Boolean
+        Dim isRented As Boolean
 
         ' A non-numeric mailbox entry leaves the labels and lists unchanged.
         If IsNumeric(txtMailboxNo.Text) Then
-            If RaldeViaDb.Mailbox_GetExpirationDate(Val(txtMailboxNo.Text), expDate, isExp) Then
-                ' isExp set means the box is rented. An expired rental still loads its names and
-                ' packages; only the date turns red.
-                If isExp Then
+            If RaldeViaDb.Mailbox_GetExpirationDate(Val(txtMailboxNo.Text), expDate, isRented) Then
+                ' An expired rental still loads its names and packages; only the date turns red.
+                If isRented Then
                     ' The expiry day itself still counts as valid.
                     If expDate < Date.Today Then
                         txtExpDate.Text = String.Format("Expired on {0}", expDate.ToString("d"))

@@ -89,22 +89,22 @@ Public Class EmailBoxHolder
 
     Private Sub select_Mailbox()
         Dim ExpDate As DateTime
-        Dim ok As Boolean
-        Dim Name As String
+        Dim isRented As Boolean
+        Dim mboxName As String
 
         ' Tag holds the last number looked up; an equal Text returns at once. This keeps Enter
         ' followed by LostFocus from querying twice, and it ends the re-entry from
         ' txtMailboxName_SelectedIndexChanged, which this method sets off by changing the name
         ' list.
         If (IsNumeric(txtMailboxNo.Text) AndAlso Not (txtMailboxNo.Tag = txtMailboxNo.Text)) Then
-            If (RaldeViaDb.Mailbox_GetExpirationDate(Val(txtMailboxNo.Text), ExpDate, ok)) Then
+            If (RaldeViaDb.Mailbox_GetExpirationDate(Val(txtMailboxNo.Text), ExpDate, isRented)) Then
                 ' The Tag is set before the name list changes, so the selection events raised
                 ' below come back here and return without querying.
                 txtMailboxNo.Tag = txtMailboxNo.Text
 
-                ' ok = False means the box exists but is not rented. In that case the full renter
-                ' list is loaded and nothing is selected.
-                If (ok) Then
+                ' A box that exists but is not rented gets the full renter list, and nothing is
+                ' selected.
+                If (isRented) Then
 
                     ' The check is strictly before today, so a box that expires today still shows
                     ' in navy as valid.
@@ -133,16 +133,16 @@ Public Class EmailBoxHolder
                         Loop
                         odr.Close()
 
-                        Name = RaldeViaDb.Mailbox_GetName(Val(txtMailboxNo.Text))
+                        mboxName = RaldeViaDb.Mailbox_GetName(Val(txtMailboxNo.Text))
 
-                        If (0 <> Name.Length) Then
+                        If (0 <> mboxName.Length) Then
                             Dim index As Integer
 
                             ' The loop does not stop at the first match, so if names repeat, the
                             ' last match is selected.
                             For index = 0 To txtMailboxName.Items.Count - 1
 
-                                If (Name = txtMailboxName.Items(index).ToString()) Then
+                                If (mboxName = txtMailboxName.Items(index).ToString()) Then
                                     txtMailboxName.SelectedIndex = index
                                 End If
 
