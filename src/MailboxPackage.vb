@@ -704,12 +704,12 @@ Partial Public Class MailboxPackage
                 ' appended to that entry instead of starting a new one.
                 If (-1 < packageIdx) Then
                     Dim emailPackage As EmailNotification._EmailMboxPackageItems = EmailPackages.Item(packageIdx)
-                    Dim package As New EmailNotification._EmailMboxPackageItem
-                    package.Carrier = lvItem.SubItems(1).Text
-                    package.TrackingNo = lvItem.SubItems(2).Text
-                    package.Notes = lvItem.SubItems(3).Text
-                    package.Location = lvItem.SubItems(4).Text
-                    emailPackage.PackageItems.Add(package)
+                    Dim packageItem As New EmailNotification._EmailMboxPackageItem
+                    packageItem.Carrier = lvItem.SubItems(1).Text
+                    packageItem.TrackingNo = lvItem.SubItems(2).Text
+                    packageItem.Notes = lvItem.SubItems(3).Text
+                    packageItem.Location = lvItem.SubItems(4).Text
+                    emailPackage.PackageItems.Add(packageItem)
                 Else
                     Dim emailPackage As New EmailNotification._EmailMboxPackageItems
                     Dim litemwo As _ListItemWithObject = CType(lvItem.Tag, _ListItemWithObject)
