@@ -290,6 +290,7 @@ Partial Public Class MailboxPackage
         End If
         Dim vRentDate As DateTime
         Dim vRentStatus As Boolean
+        Me.txtMailboxName.Tag = Nothing
         If (DbCode.RaldeViaDb.Mailbox_GetExpirationDate(CLng(Val(Me.txtMailboxNo.Text)), vRentDate, vRentStatus)) Then
             ' Records that this number has been looked up. See the early exit above.
             Me.txtMailboxNo.Tag = Me.txtMailboxNo.Text

@@ -73,6 +73,7 @@ Public Class CheckInTests
     Public Sub HoldForPickup_SetsMailboxZeroAndTakesTheCustomerFromTheAddressEntry()
         Dim seen As New List(Of String)
         Dim held As MailboxPackageObject = Nothing
+        Dim boxed As MailboxPackageObject = Nothing
         Dim ui As New Ui
         ui.Then_(Sub(screen As MailboxPackage)
                      lookup(screen, String.Empty)
@@ -83,6 +84,10 @@ Public Class CheckInTests
                      Enter(screen.txtMailboxName, "Walk")
                      scan(screen, "123456789012")
                      held = package(screen, 0)
+                     screen.chkFedEx_HAL.Checked = False
+                     lookup(screen, "101")
+                     scan(screen, "1Z999AA10123456784")
+                     boxed = package(screen, 1)
                      screen.Close()
                  End Sub).Then_(Sub(entry)
                                     Dim matches As ListBox = entry.Controls.OfType(Of ListBox)().Single()
@@ -95,6 +100,7 @@ Public Class CheckInTests
         Assert.Equal({"0|True|Hold for Customer Pickup:", "0|True|False", "Walk In Smith  smith@example.com"}, seen)
         Assert.Equal({"0", "Walk In Smith", "FedEx Hold At Location", "1", "smith@example.com", "555-401-1122@tmomail.net"},
                      {held.MailboxNo.ToString(), held.MailboxName, held.PackageClass, held.CustomerID.ToString(), held.Email, held.SMS})
+        Assert.Equal({"101", "Maria Rossi", "0", "maria@example.com"}, {boxed.MailboxNo.ToString(), boxed.MailboxName, boxed.CustomerID.ToString(), boxed.Email})
     End Sub
 
     <Fact>
