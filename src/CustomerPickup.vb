@@ -498,7 +498,10 @@ Public Class CustomerPickup
             ' A pad signature is forced only when an adult signature is required. Other pickups go
             ' straight to saving with no new capture.
             If isAdultSignatureRequired() Then
-                If DialogResult.Yes = AdultSigDisclaimer.ShowDialog(Me) Then
+                Dim answer As DialogResult = AdultSigDisclaimer.ShowDialog(Me)
+                ' Disposing the default instance makes the next adult pickup open a fresh form.
+                AdultSigDisclaimer.Dispose()
+                If DialogResult.Yes = answer Then
                     If Not signed_bySigPlusPad() Then
                         Exit Sub
                     End If

@@ -114,16 +114,22 @@ Public Class CheckOutTests
         File.WriteAllText("c:\Network\PN101\data\FedExShipments.txt", "123456789012 HOLD_AT_LOCATION ADULT_SIGNATURE_REQUIRED")
         check_In("123456789012")
         Assert.Equal("FedEx Hold At Location", Workspace.Execute(db, "SELECT PackageClass FROM Mailbox_Packages"))
+        Dim reopened As String = Nothing
         check_Out(New Ui, Sub(screen)
                               Enter(screen.txtPackageTrackingNo, "123456789012")
                               screen.cmdPickedup.PerformClick()
                               screen.cmdPickedup.PerformClick()
                           End Sub,
-                  Sub(dialogs) dialogs.Then_(Sub(disclaimer As AdultSigDisclaimer) disclaimer.cmdNonAdult.PerformClick()) _
+                  Sub(dialogs) dialogs.Then_(Sub(disclaimer As AdultSigDisclaimer)
+                                                 disclaimer.txtRemarks.Text = "DL D1234567"
+                                                 disclaimer.cmdNonAdult.PerformClick()
+                                             End Sub) _
                                       .Answer("Adult Signature Required!").Then_(Sub(disclaimer As AdultSigDisclaimer)
+                                                 reopened = disclaimer.txtRemarks.Text & "|" & disclaimer.DialogResult.ToString()
                                                  disclaimer.txtRemarks.Text = "Age 30"
                                                  disclaimer.cmdAdult.PerformClick()
                                              End Sub).Click("Save").Answer("Saved!"))
+        Assert.Equal("|None", reopened)
         Assert.Matches("^Maria Rossi\|1\|.+\.tif\|Age 30$", stored("123456789012"))
         Assert.Contains("<Alert />", File.ReadAllText("c:\Network\PN101\data\PublishDeliveryEvent_123456789012_Reply.xml"))
     End Sub
