@@ -13,6 +13,7 @@ Public Class PackageProcessingCenter
         ' The receipt printer name is looked up under the key LabelPrinter2.
         If .Job_ReceiptPrinter_Name = "(none)" Then DbCode.ReportsDb.Get_ReportPrinterName("LabelPrinter2", .Job_ReceiptPrinter_Name)
         If .Job_LabelPrinter_Name = "(none)" Then DbCode.ReportsDb.Get_ReportPrinterName("LabelPrinter", .Job_LabelPrinter_Name)
+        .Save()
       End With
 
     Catch ex As Exception

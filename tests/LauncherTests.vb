@@ -41,16 +41,14 @@ Public Class LauncherTests
     Public Sub ProcessingCenter_LoadsUnsetPrintersFromTheReportsDatabase_AndOpensEachScreen()
         Dim workspace As New Workspace
         Workspace.Execute("c:\raldevia\Reports.mdb", "UPDATE ReportPrinters SET PrinterName = ReportKey || 'Queue'")
-        ' The printer names stand at their defaults, as on a machine whose settings file does not hold them yet.
+        ' The printer names stand at their defaults and an upgrade is still due, as on a machine whose settings file
+        ' does not hold them yet, so the dashboard's Check In is the first opening of Check In.
         For Each folder As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "MailBox.Tests*", SearchOption.AllDirectories)
             Directory.Delete(folder, True)
         Next
         With Workspace.Settings
-            .Reload() : .UpgradeRequired = False : .Job_LabelPrinter_Name = "Kept"
+            .Reload() : .UpgradeRequired = True : .Job_LabelPrinter_Name = "Kept" : .Save()
         End With
-        ' Check In saves the settings as it closes; the next start reads them back from their file.
-        Call New Ui().Then_(Sub(screen As MailboxPackage) screen.Close()).FromLauncher(Function(launcher) launcher.cmdOpenMailbox)
-        Workspace.Settings.Reload()
         Dim opened As New List(Of String)
         Dim ui As New Ui
         Dim closeScreen As Action(Of Form) = Sub(screen)
